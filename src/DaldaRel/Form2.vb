@@ -1,0 +1,52 @@
+Imports DaldaRel.DaldaRels
+Imports DaldaRel.General
+Imports DaldaRel.Ultilities
+
+Namespace DaldaRel
+Public Class Form2
+    Inherits IFormDoi
+
+#Region "Custom"
+
+    Private x As New xtrausercontrol2
+    Public Sub New()
+        ' The base constructor has already run, so its grid views exist before
+        ' InitializeComponent.
+        IGridViewDs01.setColumnCheck()
+        IGridViewChiTiet01.setColumnCheck()
+        IGridViewPopUp1.setColumnCheck()
+
+        ' This call is required by the designer.
+        InitializeComponent()
+
+        ' Add any initialization after the InitializeComponent() call.
+        setSoTabThamChieu(0)
+        setSoTab(2)
+        setObj(ObtetraDataSet, Me.ObtetraDataSet.cha, ChaBindingSource, TableAdapterManager, ChaTableAdapter, MaITextEdit, TenITextEdit)
+        setTab1(Me.ObtetraDataSet.con, Me.FKconchaBindingSource, Me.ConTableAdapter)
+        setTab2(Me.ObtetraDataSet.con_copy, Me.FKconcopyma2858E14BBindingSource, Me.Con_copyTableAdapter)
+
+        setColumnsChangeTab1(New ArrayList From {"gia"})
+        setColumnsChangeTab2(New ArrayList From {"gia_1"})
+
+        ' Extra column is [gia] * [id] * 10 as Decimal, e.g. gia 2 and id 3 give 60; the second
+        ' tab uses [gia_1] * [id] * 99 instead.
+        setColumnValueTab1(Me.colEx1ChiTiet01, Me.colgia)
+        setColumnValueTab2(Me.colEx1ChiTiet02, Me.colgia_1)
+
+
+    End Sub
+
+    Private Sub BarButtonItemBaoCao_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemBaoCao.ItemClick
+    End Sub
+
+#End Region
+
+    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Con_copyTableAdapter.Fill(Me.ObtetraDataSet.con_copy)
+        Me.ChaTableAdapter.Fill(Me.ObtetraDataSet.cha)
+        Me.ConTableAdapter.Fill(Me.ObtetraDataSet.con)
+        setHeaderFooter("", "")
+    End Sub
+End Class
+End Namespace

@@ -1,0 +1,71 @@
+Namespace DaldaRel
+Partial Class IFormDoi
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Protected WithEvents colEx2ChiTiet02 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx3ChiTiet02 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx4ChiTiet02 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx5ChiTiet02 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx6ChiTiet02 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx7ChiTiet02 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx8ChiTiet02 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents controlValue1ChiTiet06 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents controlValue2ChiTiet06 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents controlValue3ChiTiet06 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents controlValue4ChiTiet06 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx1ChiTiet06 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx2ChiTiet06 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx3ChiTiet06 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx4ChiTiet06 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx5ChiTiet06 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx6ChiTiet06 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx7ChiTiet06 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx8ChiTiet06 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents controlValue1Chitiet05 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents controlValue2Chitiet05 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents controlValue3Chitiet05 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents controlValue4Chitiet05 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx1ChiTiet05 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx2ChiTiet05 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx3ChiTiet05 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx4ChiTiet05 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx5ChiTiet05 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx6ChiTiet05 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx7ChiTiet05 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx8ChiTiet05 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents controlValue1Chitiet04 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents controlValue2Chitiet04 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents controlValue3Chitiet04 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents controlValue4Chitiet04 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx1ChiTiet04 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx2ChiTiet04 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx3ChiTiet04 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx4ChiTiet04 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx5ChiTiet04 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx6ChiTiet04 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx7ChiTiet04 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx8ChiTiet04 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents controlValue1Chitiet03 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents controlValue2Chitiet03 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents controlValue3Chitiet03 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents controlValue4Chitiet03 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx1ChiTiet03 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx2ChiTiet03 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx3ChiTiet03 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx4ChiTiet03 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx5ChiTiet03 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx6ChiTiet03 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx7ChiTiet03 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents colEx8ChiTiet03 As DevExpress.XtraGrid.Columns.GridColumn
+    Protected WithEvents PersistentRepository1 As DevExpress.XtraEditors.Repository.PersistentRepository
+    Friend WithEvents RibbonControl3 As DevExpress.XtraBars.Ribbon.RibbonControl
+    Protected WithEvents BarButtonItemLuuPopUp2 As DevExpress.XtraBars.BarButtonItem
+    Protected WithEvents BarButtonItemFirstPopUp2 As DevExpress.XtraBars.BarButtonItem
+    Protected WithEvents BarButtonItemPreviousPopUp2 As DevExpress.XtraBars.BarButtonItem
+    Protected WithEvents BarButtonItemNextPopUp2 As DevExpress.XtraBars.BarButtonItem
+    Protected WithEvents BarButtonItemLastPopUp2 As DevExpress.XtraBars.BarButtonItem
+    Protected WithEvents BarButtonItemThoatPopUp2 As DevExpress.XtraBars.BarButtonItem
+    Protected WithEvents IGridControlPopUp2 As IGridControl
+    Protected WithEvents IGridViewPopUp2 As IGridView
+End Class
+End Namespace

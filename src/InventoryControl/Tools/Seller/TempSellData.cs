@@ -1,0 +1,14 @@
+using System.Collections.Generic;
+using InventoryControl.Tools.GeneralUserControls;
+
+namespace InventoryControl.Tools.Seller
+{
+    public class TempSellData
+    {
+        /// <summary>
+        /// Left null unless assigned, so readers must handle a missing list.
+        /// </summary>
+        public List<SaleProduct> Products { get; set; }
+        public int ClientIndex { get; set; }
+    }
+}
