@@ -43,9 +43,9 @@ Public Class Form2
 #End Region
 
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Con_copyTableAdapter.Fill(Me.ObtetraDataSet.con_copy)
         Me.ChaTableAdapter.Fill(Me.ObtetraDataSet.cha)
         Me.ConTableAdapter.Fill(Me.ObtetraDataSet.con)
+        Me.Con_copyTableAdapter.Fill(Me.ObtetraDataSet.con_copy)
         setHeaderFooter("", "")
     End Sub
 End Class

@@ -79,6 +79,10 @@ Public Class ISearchLookupEdit
         End If
     End Sub
 
+    Private Sub ISearchLookupEdit_Enter1(ByVal sender As Object, ByVal e As EventArgs)
+        If Not flagEnter Then ShowPopup()
+    End Sub
+
     Public Function getRows() As DataRow
         Return rows
     End Function

@@ -38,7 +38,7 @@ namespace InventoryControl.Dashboards
 		SkladAdministratorUserControl skladAdministratorUserControl;
 		TillAdministratorUserControl tillAdministratorUserControl;
 		ShopsUserControl shopsUserControl;
-		ShopDiscountsUserControl shopDiscountsUserControl;
+		ShopDiscountsUserControlV2 shopDiscountsUserControl;
 		InventarizationsUserControl inventarizationsUserControl;
 		ReturnsAdministratorUserControl returnsAdministratorUserControl;
 		DecomissionsAdministratorUserControl decomissionsAdministratorUserControl;

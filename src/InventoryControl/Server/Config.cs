@@ -25,6 +25,8 @@ namespace InventoryControl.Server
             await Request.Post("set_config", parameters, cancelToken);
         }
 
+        public static Printer.Config Current => Printer.Config.Current;
+
         public static async Task<InventoryControl.Service.ConfigOnline> GetConfig(CancellationToken cancelToken = new CancellationToken())
         {
             var parameters = new Dictionary<string, string>();

@@ -13,10 +13,10 @@ namespace InventoryControl.Server
     {
         public static DateTime LastRequestTime = DateTime.MaxValue;
 
-        public static readonly string UpdateDownloadLink = "http://203.0.113.10:9010/files/update.zip";
-        public static readonly string UpdateHost = "http://203.0.113.10:9010/utils/";
-        public static readonly string ClientHost = "http://203.0.113.10:9010/client/";
-        public static readonly string TrialHost = "http://203.0.113.10:9010/trial/";
+        public static string UpdateDownloadLink => Printer.Config.Current.Server + "files/update.zip";
+        public static string UpdateHost => Printer.Config.Current.Server + "utils/";
+        public static string ClientHost => Printer.Config.Current.Server + "client/";
+        public static string TrialHost => Printer.Config.Current.Server + "trial/";
 
         private static Response ReturnResponse(string str, CancellationToken cancelToken)
         {

@@ -15,6 +15,7 @@ namespace InventoryControl.Server
         {
             try
             {
+                Directory.CreateDirectory(Folder);
                 File.WriteAllText(Folder + "products_" + GetPrefix() + ".txt", JsonConvert.SerializeObject(products), Encoding.UTF8);
             }
             catch { }
@@ -48,6 +49,7 @@ namespace InventoryControl.Server
         {
             try
             {
+                Directory.CreateDirectory(Folder);
                 File.WriteAllText(Folder + "sales_" + GetPrefix() + ".txt", JsonConvert.SerializeObject(sales), Encoding.UTF8);
             }
             catch { }

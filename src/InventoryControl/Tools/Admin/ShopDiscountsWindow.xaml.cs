@@ -38,6 +38,8 @@ namespace InventoryControl.Tools.Admin
             InitializeComponent();
             DeleteVisual = (Visual)this.FindResource("appbar_delete");
             IconGrayStyle = (Style)this.FindResource("controlIconsGrayStyle");
+            // A seller (saleIcon of the seller dashboard) has no shop list: it edits its own shop.
+            Dashboards.Admin.Shops = Dashboards.Admin.Shops ?? new List<Shop> { Dashboards.Seller.Shop };
 
             foreach (var userDashboard in Dashboards.Admin.Shops)
             {

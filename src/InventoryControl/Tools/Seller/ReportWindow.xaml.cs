@@ -19,6 +19,7 @@ using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Data;
 using xNet;
+using Coming = InventoryControl.Entities.Coming;
 
 namespace InventoryControl.Tools.Seller
 {

@@ -1,5 +1,5 @@
 using System.Collections.Generic;
-using InventoryControl.Tools.GeneralUserControls;
+using InventoryControl.Entities;
 
 namespace InventoryControl.Tools.Seller
 {

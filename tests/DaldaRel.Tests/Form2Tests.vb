@@ -1,0 +1,26 @@
+Public Class Form2Tests
+    <Fact>
+    Public Sub Form2ShowsMasterRowsAndTheDetailRowsOfTheSelectedOne()
+        EmptyDatabase()
+        Sql("INSERT INTO dbo.cha (ma, ten, gia) VALUES ('A1', N'Một', 5)")
+        Sql("INSERT INTO dbo.cha (ma, ten, gia) VALUES ('A2', N'Hai', 7)")
+        Sql("INSERT INTO dbo.con (ma, ten, gia) VALUES ('A2', N'con của A2', 2)")
+        Sql("INSERT INTO con_copy (ma, ten, gia_1) VALUES ('A2', N'bản sao A2', 3)")
+        Sql("INSERT INTO con_copy (ma, ten, gia_1) VALUES ('A1', N'bản sao A1', 4)")
+        Using f = OpenForm2()
+            Dim list = Part(f, "IGridViewDs01")
+            Assert.Equal(2, CInt(list.RowCount))
+            Assert.Equal("A2", list.GetRowCellValue(1, "ma"))
+            list.FocusedRowHandle = 1
+            Pump()
+            Assert.Equal("A2", Part(f, "MaITextEdit").EditValue)
+            Assert.Equal("Hai", Part(f, "TenITextEdit").Text)
+            Dim tab1 = Part(f, "IGridViewChiTiet01")
+            Assert.Equal(1, CInt(tab1.RowCount))
+            Assert.Equal("con của A2", tab1.GetRowCellValue(0, "ten"))
+            Dim tab2 = Part(f, "IGridViewChiTiet02")
+            Assert.Equal(1, CInt(tab2.RowCount))
+            Assert.Equal("bản sao A2", tab2.GetRowCellValue(0, "ten"))
+        End Using
+    End Sub
+End Class
