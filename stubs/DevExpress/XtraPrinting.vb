@@ -134,8 +134,8 @@ Namespace DevExpress.XtraPrinting
         Public Property Landscape As Boolean
         Public Event CreateReportHeaderArea As CreateAreaEventHandler
 
-        ' What the last preview shows, one text per line: report header bricks, page header lines, the
-        ' column captions and each row (cells joined by Tab), then the page footer of page 1.
+        ' What the last preview shows, one non-empty text per line: report header bricks, page header lines,
+        ' the column captions and each row (cells joined by Tab), then the page footer of page 1.
         Public ReadOnly Property PreviewLines As New List(Of String)
         ' The preview window last opened by ShowRibbonPreview.
         Public ReadOnly Property PreviewDialog As Form
@@ -209,12 +209,12 @@ Namespace DevExpress.XtraPrinting
 
             PreviewLines.Clear()
             For Each b In bricks
-                PreviewLines.Add(b.Text)
+                If b.Text <> "" Then PreviewLines.Add(b.Text)
             Next
             For Each c In headerCells
-                If c <> "" Then PreviewLines.AddRange(c.Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None))
+                PreviewLines.AddRange(c.Split(New String() {vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries))
             Next
-            PreviewLines.Add(String.Join(vbTab, columns))
+            If columns.Count > 0 Then PreviewLines.Add(String.Join(vbTab, columns))
             For Each r In rows
                 PreviewLines.Add(String.Join(vbTab, r))
             Next

@@ -75,10 +75,10 @@ namespace InventoryControl.Tools.Admin
         /// </summary>
         private async Task Init(bool showWait)
         {
-            BarcodeHandler.SetInputProductHandler(OnInputProduct);
             Shop shop = SelectedShop;
             if (showWait)
             {
+                BarcodeHandler.SetInputProductHandler(OnInputProduct);
                 loadErrorPanel.Visibility = Visibility.Collapsed;
                 waitLabel.Text = $"Загрузка товаров магазина '{shop.Name}'";
                 waitPanel.Visibility = Visibility.Visible;
@@ -273,7 +273,7 @@ namespace InventoryControl.Tools.Admin
             {
                 barcode = BarcodeGenerator.Generate();
             }
-            if (ShopProducts.Any(p => p.BarCode == barcode && p != EditedProduct))
+            if (ShopProducts.Any(p => p.BarCode == barcode && (EditedProduct == null || p.ID != EditedProduct.ID)))
             {
                 MessageWindows.Stop("Товар с таким штрихкодом уже есть!");
                 return;
@@ -307,7 +307,10 @@ namespace InventoryControl.Tools.Admin
                 else
                 {
                     await Server.Products.EditProduct(product);
-                    ShopProducts[ShopProducts.IndexOf(EditedProduct)] = product;
+                    // Found by id: the minute's reload may have replaced the list meanwhile.
+                    int index = ShopProducts.IndexOf(ShopProducts.FirstOrDefault(p => p.ID == product.ID));
+                    if (index >= 0)
+                        ShopProducts[index] = product;
                 }
             }
             catch (Exception ex)
@@ -339,7 +342,7 @@ namespace InventoryControl.Tools.Admin
                 MessageWindows.Stop(ex.Message);
                 return;
             }
-            ShopProducts.Remove(product);
+            ShopProducts.Remove(ShopProducts.FirstOrDefault(p => p.ID == product.ID));
             RecalculateCounters();
         }
 
