@@ -1401,7 +1401,7 @@ Partial Class Form2
         '
         Me.TableAdapterManager.BackupDataSetBeforeUpdate = False
         Me.TableAdapterManager.chaTableAdapter = Me.ChaTableAdapter
-        Me.TableAdapterManager.con_copyTableAdapter = Nothing
+        Me.TableAdapterManager.con_copyTableAdapter = Me.Con_copyTableAdapter
         Me.TableAdapterManager.conTableAdapter = Me.ConTableAdapter
         Me.TableAdapterManager.dmkhachhangTableAdapter = Nothing
         Me.TableAdapterManager.UpdateOrder = DaldaRel.obtetraDataSetTableAdapters.TableAdapterManager.UpdateOrderOption.InsertUpdateDelete

@@ -18,6 +18,9 @@ Public Class Form2
 
         ' This call is required by the designer.
         InitializeComponent()
+        ' Mono's BindingSource drops a DataMember set before its DataSource during BeginInit.
+        FKconchaBindingSource.DataMember = "FK_con_cha"
+        FKconcopyma2858E14BBindingSource.DataMember = "FK__con_copy__ma__2858E14B"
 
         ' Add any initialization after the InitializeComponent() call.
         setSoTabThamChieu(0)
@@ -38,6 +41,7 @@ Public Class Form2
     End Sub
 
     Private Sub BarButtonItemBaoCao_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemBaoCao.ItemClick
+        PrintableComponentLink7.ShowRibbonPreview(DevExpress.LookAndFeel.UserLookAndFeel.Default)
     End Sub
 
 #End Region

@@ -17,27 +17,25 @@ Partial Public Class IFormDoi
     ''' <summary>
     ''' Collects the "uid" of every row deleted since the last AcceptChanges, one list per table. It
     ''' has to run before saving, because once changes are accepted the deleted rows leave the
-    ''' tables. A table that is Nothing leaves its list as it was. Each list is cleared first, so it
-    ''' holds only the current deletions.
+    ''' tables. A table that is Nothing, or has no "uid" column, leaves its list as it was. Each list
+    ''' is cleared first, so it holds only the current deletions.
     ''' </summary>
     Private Sub setLstGuiDeleted()
         Dim dv As DataView
         Dim dt_Deleted As DataTable
         Dim dr As DataRow
-        If Not dt Is Nothing Then
+        If Not dt Is Nothing AndAlso dt.Columns.Contains("uid") Then
             ' With the Deleted row-state filter the view exposes each row's original values.
             ' ToTable copies them, so "uid" can still be read after the row is deleted.
             dv = New DataView(dt, Nothing, Nothing, DataViewRowState.Deleted)
             dt_Deleted = dv.ToTable
             lstGuidDeleted.Clear()
             For Each dr In dt_Deleted.Rows
-                ' Every table needs a Guid "uid" column. Otherwise the cast throws, and inside
-                ' getSave that aborts the save.
                 lstGuidDeleted.Add(CType(dr.Item("uid"), Guid))
             Next
         End If
 
-        If Not dt1 Is Nothing Then
+        If Not dt1 Is Nothing AndAlso dt1.Columns.Contains("uid") Then
             dv = New DataView(dt1, Nothing, Nothing, DataViewRowState.Deleted)
             dt_Deleted = dv.ToTable
             lstGuIdDeleted_tab1.Clear()
@@ -46,7 +44,7 @@ Partial Public Class IFormDoi
             Next
         End If
 
-        If Not dt2 Is Nothing Then
+        If Not dt2 Is Nothing AndAlso dt2.Columns.Contains("uid") Then
             dv = New DataView(dt2, Nothing, Nothing, DataViewRowState.Deleted)
             dt_Deleted = dv.ToTable
             lstGuIdDeleted_tab2.Clear()
@@ -55,7 +53,7 @@ Partial Public Class IFormDoi
             Next
         End If
 
-        If Not dt3 Is Nothing Then
+        If Not dt3 Is Nothing AndAlso dt3.Columns.Contains("uid") Then
             dv = New DataView(dt3, Nothing, Nothing, DataViewRowState.Deleted)
             dt_Deleted = dv.ToTable
             lstGuIdDeleted_tab3.Clear()
@@ -64,7 +62,7 @@ Partial Public Class IFormDoi
             Next
         End If
 
-        If Not dt4 Is Nothing Then
+        If Not dt4 Is Nothing AndAlso dt4.Columns.Contains("uid") Then
             dv = New DataView(dt4, Nothing, Nothing, DataViewRowState.Deleted)
             dt_Deleted = dv.ToTable
             lstGuIdDeleted_tab4.Clear()
@@ -73,7 +71,7 @@ Partial Public Class IFormDoi
             Next
         End If
 
-        If Not dt5 Is Nothing Then
+        If Not dt5 Is Nothing AndAlso dt5.Columns.Contains("uid") Then
             dv = New DataView(dt5, Nothing, Nothing, DataViewRowState.Deleted)
             dt_Deleted = dv.ToTable
             lstGuIdDeleted_tab5.Clear()
@@ -82,7 +80,7 @@ Partial Public Class IFormDoi
             Next
         End If
 
-        If Not dt6 Is Nothing Then
+        If Not dt6 Is Nothing AndAlso dt6.Columns.Contains("uid") Then
             dv = New DataView(dt6, Nothing, Nothing, DataViewRowState.Deleted)
             dt_Deleted = dv.ToTable
             lstGuIdDeleted_tab6.Clear()

@@ -566,6 +566,8 @@ Partial Public Class IFormDoi
             ' AddNew moves the binding source to the new row. The cast requires bd to be bound to
             ' a DataTable or DataView.
             Dim dv As DataRowView = CType(bd.AddNew, DataRowView)
+            ' Mono's BindingSource.AddNew leaves Position where it was.
+            bd.Position = bd.IndexOf(dv)
             controlFirst.Focus()
             ' Opening the lookup popup lets the user pick the first value at once.
             If TypeOf controlFirst Is DaldaRel.DaldaRels.ISearchLookupEdit Then CType(controlFirst, DaldaRels.ISearchLookupEdit).ShowPopup()

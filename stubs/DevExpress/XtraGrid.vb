@@ -60,6 +60,7 @@ Namespace DevExpress.XtraGrid
             AddHandler Dgv.ColumnWidthChanged, AddressOf DgvColumnWidthChanged
             AddHandler Dgv.Scroll, Sub(s, e) LayoutFilterBoxes()
             AddHandler Dgv.Resize, Sub(s, e) LayoutFilterBoxes()
+            AddHandler filterPanel.VisibleChanged, Sub(s, e) LayoutFilterBoxes()
         End Sub
 
         Friend ReadOnly Property CurView As ColumnView
@@ -178,6 +179,7 @@ Namespace DevExpress.XtraGrid
                 Else
                     dc = New DataGridViewTextBoxColumn()
                     If t IsNot GetType(Object) Then dc.ValueType = t
+                    If t Is GetType(DateTime) Then dc.DefaultCellStyle.Format = "d"
                 End If
                 dc.Name = If(col.Name <> "", col.Name, col.FieldName)
                 dc.HeaderText = If(col.Caption <> "", col.Caption, col.FieldName)
@@ -203,7 +205,7 @@ Namespace DevExpress.XtraGrid
             findPanel.Visible = view.OptionsFind.AlwaysVisible
             filterPanel.Visible = view.OptionsView.ShowAutoFilterRow
             filterPanel.Controls.Clear()
-            If filterPanel.Visible Then
+            If view.OptionsView.ShowAutoFilterRow Then
                 For Each dc As DataGridViewColumn In Dgv.Columns
                     Dim col = DirectCast(dc.Tag, GridColumn)
                     Dim tb As New TextBox With {.Name = "filter_" & col.FieldName, .Tag = col, .Text = view.GetAutoFilterText(col)}
@@ -215,7 +217,6 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         Private Sub LayoutFilterBoxes()
-            If Not filterPanel.Visible Then Return
             Dim x = If(Dgv.RowHeadersVisible, Dgv.RowHeadersWidth, 0) - Dgv.HorizontalScrollingOffset
             Dim i = 0
             For Each tb As Control In filterPanel.Controls

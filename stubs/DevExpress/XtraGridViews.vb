@@ -151,7 +151,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private ReadOnly filterTexts As New Dictionary(Of GridColumn, String)
         Private ReadOnly filterCriteria As New Dictionary(Of GridColumn, CriteriaOperator)
         Friend findText As String = ""
-        Private adding, syncingPosition, syncQueued As Boolean
+        Private adding, syncingPosition, syncQueued, deferSync As Boolean
         Private pendingColumns, pendingRows As Boolean
         Private busy As Integer
         Friend filling As Boolean
@@ -251,21 +251,27 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return If(Nullable.GetUnderlyingType(p.PropertyType), p.PropertyType)
         End Function
 
+        ''' <summary>Data changes update the row handles at once; the DataGridView follows on the next message.</summary>
         Private Sub OnListChanged(sender As Object, e As ListChangedEventArgs)
             If adding Then
                 RebuildMap()
                 Return
             End If
-            Select Case e.ListChangedType
-                Case ListChangedType.ItemChanged
-                    UpdateTotals()
-                    RequestSync(True)
-                Case ListChangedType.PropertyDescriptorAdded, ListChangedType.PropertyDescriptorChanged, ListChangedType.PropertyDescriptorDeleted
-                    pendingColumns = True
-                    RefreshData()
-                Case Else
-                    RefreshData()
-            End Select
+            deferSync = True
+            Try
+                Select Case e.ListChangedType
+                    Case ListChangedType.ItemChanged
+                        UpdateTotals()
+                        RequestSync(True)
+                    Case ListChangedType.PropertyDescriptorAdded, ListChangedType.PropertyDescriptorChanged, ListChangedType.PropertyDescriptorDeleted
+                        pendingColumns = True
+                        RefreshData()
+                    Case Else
+                        RefreshData()
+                End Select
+            Finally
+                deferSync = False
+            End Try
         End Sub
 
         Private Sub OnPositionChanged(sender As Object, e As EventArgs)
@@ -582,7 +588,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public Sub ShowEditor()
             If Not IsShown OrElse Not OptionsBehavior.Editable Then Return
-            SyncNow()
+            If busy = 0 Then SyncNow()
             Dim dgv = fGrid.Dgv
             If dgv.CurrentCell IsNot Nothing Then
                 Try
@@ -753,9 +759,14 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Private Sub RequestSync(rows As Boolean)
             If rows Then pendingRows = True
-            If Not IsShown OrElse Initializing Then Return
-            If busy > 0 Then Return
-            SyncNow()
+            If Not IsShown OrElse Initializing OrElse busy > 0 Then Return
+            If deferSync AndAlso fGrid.IsHandleCreated Then QueueSync() Else SyncNow()
+        End Sub
+
+        Private Sub QueueSync()
+            If syncQueued Then Return
+            syncQueued = True
+            fGrid.BeginInvoke(New MethodInvoker(AddressOf SyncNow))
         End Sub
 
         Private Sub Enter()
@@ -764,11 +775,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Private Sub Leave()
             busy -= 1
-            If busy > 0 OrElse syncQueued OrElse Not IsShown Then Return
-            If fGrid.IsHandleCreated Then
-                syncQueued = True
-                fGrid.BeginInvoke(New MethodInvoker(AddressOf SyncNow))
-            End If
+            If busy = 0 AndAlso IsShown AndAlso fGrid.IsHandleCreated Then QueueSync()
         End Sub
 
         ''' <summary>Brings the DataGridView's columns, rows, values and current cell in line with the view.</summary>
@@ -897,7 +904,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Friend Sub DgvCellValidating(e As DataGridViewCellValidatingEventArgs)
             Dim dgv = fGrid.Dgv
-            If filling OrElse Not dgv.IsCurrentCellInEditMode OrElse Not dgv.IsCurrentCellDirty Then Return
+            If filling OrElse Not dgv.IsCurrentCellInEditMode Then Return
             Dim col = TryCast(dgv.Columns(e.ColumnIndex).Tag, GridColumn)
             Dim value As Object = e.FormattedValue
             Try

@@ -1,4 +1,23 @@
+Imports DevExpress.XtraBars.Ribbon
+
 Public Class Form2Tests
+    <Fact>
+    Public Sub Form2OpensWithItsListFieldsAndRibbon()
+        EmptyDatabase()
+        Using f = OpenForm2()
+            Assert.True(f.Visible)
+            Assert.Equal("FormDoi", f.Text)
+            Dim ribbon = f.Controls.OfType(Of RibbonControl)().First()
+            Dim shown = ribbon.ToolStrip.Items.Cast(Of ToolStripItem)().Where(Function(i) i.Visible).Select(Function(i) i.Text).ToList()
+            For Each caption In {"TẠO MỚI", "LƯU", "SỬA", "XÓA", "LÀM TƯƠI", "BÁO CÁO", "HỦY THAY ĐỔI", "THOÁT"}
+                Assert.Contains(caption, shown)
+            Next
+            Assert.True(Part(f, "IGridControlDs01").Visible)
+            Assert.True(Part(f, "MaITextEdit").Visible)
+            Assert.True(Part(f, "IGridControlChiTiet02").Visible)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Form2ShowsMasterRowsAndTheDetailRowsOfTheSelectedOne()
         EmptyDatabase()
