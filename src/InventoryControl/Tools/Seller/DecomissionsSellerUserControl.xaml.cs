@@ -6,19 +6,15 @@ using System;
 using System.Collections.Generic;
 using System.Linq;
 using System.Threading.Tasks;
-using System.Windows;
-using System.Windows.Controls;
 
 namespace InventoryControl.Tools.Seller
 {
     /// <summary>
     /// The shop's write-offs of today, and adding one: a product (chosen or scanned) and the count.
     /// </summary>
-    public partial class DecomissionsSellerUserControl : UserControl
+    public partial class DecomissionsSellerUserControl : SellerStockUserControl
     {
-        List<Product> ShopProducts = new List<Product>();
         List<Decommission> TodayDecommissions = new List<Decommission>();
-        bool isInitialized;
 
         public DecomissionsSellerUserControl()
         {
@@ -26,35 +22,14 @@ namespace InventoryControl.Tools.Seller
         }
 
         /// <summary>
-        /// Loads the shop's products (get_products) and today's write-offs (get_today_decommissions).
+        /// Today's write-offs (get_today_decommissions).
         /// </summary>
-        public async Task Init(bool force)
+        protected override async Task LoadToday()
         {
-            BarcodeHandler.SetInputProductHandler(OnInputProduct);
-            if (isInitialized && !force)
-                return;
-
-            loadErrorPanel.Visibility = Visibility.Collapsed;
-            waitPanel.Visibility = Visibility.Visible;
-            try
-            {
-                ShopProducts = (await Products.GetProducts(Dashboards.Seller.ShopID)).OrderBy(p => p.Title).ToList();
-                TodayDecommissions = await Decomissions.GetTodayDecomissions(Dashboards.Seller.ShopID);
-            }
-            catch (Exception ex)
-            {
-                loadErrorTextLabel.Text = ex.Message;
-                waitPanel.Visibility = Visibility.Collapsed;
-                loadErrorPanel.Visibility = Visibility.Visible;
-                return;
-            }
-            productCB.ItemsSource = ShopProducts.Select(p => p.ToFullName() + " (" + p.BarCode + ")").ToList();
-            RefreshGrid();
-            isInitialized = true;
-            waitPanel.Visibility = Visibility.Collapsed;
+            TodayDecommissions = await Decomissions.GetTodayDecomissions(Dashboards.Seller.ShopID);
         }
 
-        private void RefreshGrid()
+        protected override void RefreshGrid()
         {
             decomissionsDataGrid.ItemsSource = TodayDecommissions;
             decomissionsDataGrid.Items.Refresh();
@@ -63,75 +38,10 @@ namespace InventoryControl.Tools.Seller
         }
 
         /// <summary>
-        /// A scan opens the panel with that product; scanning it again adds one to the count.
+        /// Sends the write-off (add_decommission).
         /// </summary>
-        private void OnInputProduct(string barcode)
+        protected override async Task Add(Product product, int count)
         {
-            if (!isInitialized)
-                return;
-            int index = ShopProducts.FindIndex(p => p.BarCode == barcode);
-            if (index == -1)
-            {
-                MessageWindows.Stop("Товар с штрихкодом " + barcode + " не найден!");
-            }
-            else if (addEditPanel.Visibility == Visibility.Visible && productCB.SelectedIndex == index)
-            {
-                countNUD.Value = (countNUD.Value ?? 0) + 1;
-            }
-            else
-            {
-                ShowAddPanel(index);
-            }
-        }
-
-        private void ShowAddPanel(int productIndex)
-        {
-            productCB.SelectedIndex = productIndex;
-            countNUD.Value = 1;
-            addEditPanel.Visibility = Visibility.Visible;
-            // Focus off the text boxes, so a scanner's digits don't land in them.
-            addEditBorder.Focus();
-            Dashboards.Seller.DashboardWindow.SetOnEscapePressHandler(HideAddPanel);
-        }
-
-        private void HideAddPanel()
-        {
-            addEditPanel.Visibility = Visibility.Collapsed;
-            Dashboards.Seller.DashboardWindow.UnsetOnEscapePressHandler();
-        }
-
-        private void addButton_Click(object sender, RoutedEventArgs e)
-        {
-            if (isInitialized)
-                ShowAddPanel(-1);
-        }
-
-        private void cancelButton_Click(object sender, RoutedEventArgs e)
-        {
-            HideAddPanel();
-        }
-
-        private async void refreshButton_Click(object sender, RoutedEventArgs e)
-        {
-            await Init(true);
-        }
-
-        /// <summary>
-        /// Sends the write-off (add_decommission) and shows it in today's list.
-        /// </summary>
-        private async void saveButton_Click(object sender, RoutedEventArgs e)
-        {
-            if (productCB.SelectedIndex == -1)
-            {
-                MessageWindows.Stop("Выберите товар!");
-                return;
-            }
-            if (!countNUD.Value.HasValue)
-            {
-                MessageWindows.Stop("Укажите количество!");
-                return;
-            }
-            Product product = ShopProducts[productCB.SelectedIndex];
             var decommission = new Decommission
             {
                 BarCode = product.BarCode,
@@ -139,22 +49,12 @@ namespace InventoryControl.Tools.Seller
                 Model = product.Model,
                 Color = product.Color,
                 Size = product.Size,
-                Count = (int)countNUD.Value.Value,
+                Count = count,
                 Price = product.Price,
                 Date = DateTime.Now
             };
-            try
-            {
-                await Decomissions.AddDecommission(decommission, Dashboards.Seller.ShopID);
-            }
-            catch (Exception ex)
-            {
-                MessageWindows.Stop(ex.Message);
-                return;
-            }
+            await Decomissions.AddDecommission(decommission, Dashboards.Seller.ShopID);
             TodayDecommissions.Insert(0, decommission);
-            RefreshGrid();
-            HideAddPanel();
         }
     }
 }
