@@ -21,6 +21,10 @@ Public Class Form2
         ' Mono's BindingSource drops a DataMember set before its DataSource during BeginInit.
         FKconchaBindingSource.DataMember = "FK_con_cha"
         FKconcopyma2858E14BBindingSource.DataMember = "FK__con_copy__ma__2858E14B"
+        ' The designer left the master fields without layout items, so view mode (Editor.setReadonly) never locked them.
+        LayoutControlGroupThongTin.Items.AddRange(New DevExpress.XtraLayout.BaseLayoutItem() {
+            New DevExpress.XtraLayout.LayoutControlItem With {.Control = MaITextEdit, .TextVisible = False, .Size = New Size(287, 22)},
+            New DevExpress.XtraLayout.LayoutControlItem With {.Control = TenITextEdit, .TextVisible = False, .Location = New Point(287, 0), .Size = New Size(334, 22)}})
 
         ' Add any initialization after the InitializeComponent() call.
         setSoTabThamChieu(0)

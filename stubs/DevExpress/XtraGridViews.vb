@@ -151,7 +151,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private ReadOnly filterTexts As New Dictionary(Of GridColumn, String)
         Private ReadOnly filterCriteria As New Dictionary(Of GridColumn, CriteriaOperator)
         Friend findText As String = ""
-        Private adding, syncingPosition, syncQueued, deferSync As Boolean
+        Private adding, syncingPosition, syncQueued, deferSync, posting As Boolean
         Private pendingColumns, pendingRows As Boolean
         Private busy As Integer
         Friend filling As Boolean
@@ -387,6 +387,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim item = ItemOf(rowHandle)
             If item Is Nothing OrElse column Is Nothing Then Return Nothing
             Return GetItemValue(item, rowsMap(rowHandle), column)
+        End Function
+
+        ''' <summary>The cell's value as the column's editor displays it.</summary>
+        Public Function GetRowCellDisplayText(rowHandle As Integer, column As GridColumn) As String
+            Return column.RealColumnEdit.GetDisplayText(GetRowCellValue(rowHandle, column))
         End Function
 
         Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
@@ -933,8 +938,9 @@ Namespace DevExpress.XtraGrid.Views.Base
             If e.RowIndex >= 0 Then ShowInvalidValue(e.RowIndex, If(e.Exception IsNot Nothing, e.Exception.Message, "Invalid value"), e.Exception, Nothing)
         End Sub
 
+        ''' <summary>Posts a cell the user edited; a handler that closes the editor meanwhile does not post it again.</summary>
         Friend Sub DgvCellValueChanged(e As DataGridViewCellEventArgs)
-            If filling OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+            If filling OrElse posting OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
             Dim dgv = fGrid.Dgv
             Enter()
             Try
@@ -946,6 +952,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 If h < 0 Then Return
                 dgv.Rows(e.RowIndex).ErrorText = ""
                 Dim col = DirectCast(dgv.Columns(e.ColumnIndex).Tag, GridColumn)
+                posting = True
                 Try
                     SetRowCellValue(h, col, dgv(e.ColumnIndex, e.RowIndex).Value)
                 Catch ex As Exception
@@ -953,6 +960,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                     pendingRows = True
                 End Try
             Finally
+                posting = False
                 Leave()
             End Try
         End Sub

@@ -240,20 +240,11 @@ Namespace DevExpress.XtraPrinting
             For i As Integer = 0 To CInt(view.RowCount) - 1
                 Dim row As New List(Of String)
                 For Each c In cols
-                    row.Add(CellText(view, i, c))
+                    row.Add(CStr(view.GetRowCellDisplayText(i, c)))
                 Next
                 rows.Add(row.ToArray())
             Next
         End Sub
-
-        Private Shared Function CellText(view As Object, rowHandle As Integer, column As Object) As String
-            Try
-                Return CStr(view.GetRowCellDisplayText(rowHandle, column))
-            Catch ex As MissingMemberException
-                Dim v As Object = view.GetRowCellValue(rowHandle, column)
-                Return If(v Is Nothing OrElse IsDBNull(v), "", v.ToString())
-            End Try
-        End Function
 
         Private Shared Function HasText(cells As String()) As Boolean
             Return cells.Any(Function(c) c <> "")

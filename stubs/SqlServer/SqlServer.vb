@@ -165,7 +165,7 @@ Class Session
     Sub Run()
         Try
             Do
-                Dim ptype As Byte, status As Byte
+                Dim ptype As Byte, status As Byte = 0   ' a Dim in a loop keeps its last value unless set
                 Dim m = ReadMessage(ptype, status)
                 If m Is Nothing Then Exit Do
                 out.SetLength(0) : lastDone = -1

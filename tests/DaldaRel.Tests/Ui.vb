@@ -26,7 +26,10 @@ Public Module Ui
         Dim here = AppDomain.CurrentDomain.BaseDirectory
         Dim db = Path.Combine(Path.GetTempPath(), "obtetra-test-" & port & ".db")
         Dim schema = Path.Combine(here, "..", "..", "..", "..", "..", "src", "DaldaRel", "obtetra.sql")
-        server = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} ""{2}"" ""{3}""", Path.Combine(here, "SqlServer.exe"), port, db, schema)) With {.UseShellExecute = False})
+        server = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1} ""{2}"" ""{3}""", Path.Combine(here, "SqlServer.exe"), port, db, schema)) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        server.BeginOutputReadLine()
+        server.BeginErrorReadLine()
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() server.Kill()
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() server.Kill()
         Dim settings = GetType(DaldaRel.Form2).Assembly.GetType("My.MySettings").GetProperty("Default").GetValue(Nothing)
         settings.Item("obtetraConnectionString") = String.Format("Data Source=127.0.0.1,{0};Initial Catalog=obtetra;User ID=sa;Password=test", port)
