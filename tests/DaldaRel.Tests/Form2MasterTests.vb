@@ -2,18 +2,6 @@ Imports DevExpress.XtraBars.Ribbon
 
 ''' <summary>The master record jobs of Form2's main ribbon, clicked as a user clicks them.</summary>
 Public Class Form2MasterTests
-    ' The form shows its errors in plain message boxes, which Answer cannot click; closing them lets a broken job fail instead of wait.
-    Private Shared WithEvents closer As Timer
-
-    Public Sub New()
-        If closer Is Nothing Then closer = New Timer With {.Interval = 500, .Enabled = True}
-    End Sub
-
-    Private Shared Sub closer_Tick(sender As Object, e As EventArgs) Handles closer.Tick
-        Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.GetType().Name = "MessageBoxForm")
-        If box IsNot Nothing Then box.Close()
-    End Sub
-
     Private Sub Click(f As Form, caption As String)
         f.Controls.OfType(Of RibbonControl)().First().ToolStrip.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = caption).PerformClick()
         Pump()

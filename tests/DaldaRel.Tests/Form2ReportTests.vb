@@ -109,28 +109,27 @@ Public Class Form2ReportTests
             find.Text = "Bình"
             Pump()
             Assert.Equal(1, CInt(lookup.Properties.View.RowCount))
-            Reply("OK")
+            Answer("OK")
             Send(find, &H100, Keys.Enter, 0)
             Assert.Equal("KH2", lookup.EditValue)
             Assert.Equal("Công ty Bình", lookup.Text)
-            Assert.Contains("changed father!!!", shown)
+            Assert.Contains("changed father!!!", Prompts)
         End Using
     End Sub
 
     Private ReadOnly shown As New List(Of String)
 
-    ''' <summary>Clicks the button with that text on the next modal dialog (Mono's MessageBox or file
-    ''' dialog), typing fileName into its file name box first; its text goes to shown.</summary>
-    Private Sub Reply(button As String, Optional fileName As String = Nothing)
+    ''' <summary>Clicks the button with that text on the next modal file dialog, typing fileName into
+    ''' its file name box first; its caption goes to shown.</summary>
+    Private Sub Reply(button As String, fileName As String)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(o) o.Modal).ToList()
                                    Dim b = d.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text = button)
                                    If b Is Nothing Then Continue For
                                    t.Dispose()
-                                   Dim text = d.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-                                   shown.Add(If(text Is Nothing, d.Text, CStr(text.GetValue(d))))
-                                   If fileName IsNot Nothing Then d.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = fileName
+                                   shown.Add(d.Text)
+                                   d.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.Text = "").Text = fileName
                                    b.PerformClick()
                                    Return
                                Next

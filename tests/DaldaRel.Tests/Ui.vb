@@ -67,6 +67,8 @@ Public Module Ui
     ''' <summary>Opens Form2 the way the program's start does (My.Forms creates it with New).</summary>
     Public Function OpenForm2() As DaldaRel.Form2
         StartDatabase()
+        If clicker Is Nothing Then clicker = New Timer With {.Interval = 50, .Enabled = True}
+        Prompts.Clear()
         Dim f As New DaldaRel.Form2()
         f.Show()
         Pump()
@@ -78,18 +80,25 @@ Public Module Ui
         For Each b In buttons
             answers.Enqueue(b)
         Next
-        If clicker Is Nothing Then
-            clicker = New Timer With {.Interval = 50}
-            clicker.Start()
-        End If
     End Sub
 
     Private Sub clicker_Tick(sender As Object, e As EventArgs) Handles clicker.Tick
-        If answers.Count = 0 Then Return
-        For Each f As Form In Application.OpenForms
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(o) o.Modal).ToList()
+            ' Mono's own MessageBox keeps its text in a private field and names no button.
+            Dim plain = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Dim prompt = If(plain IsNot Nothing, CStr(plain.GetValue(f)), String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+            If answers.Count = 0 Then
+                ' An unexpected plain box (the form's error message) is closed, so the test fails instead of waiting.
+                If plain IsNot Nothing Then
+                    Prompts.Add(prompt)
+                    f.Close()
+                End If
+                Return
+            End If
             Dim found = f.Controls.Find(answers.Peek(), True).OfType(Of Button)().FirstOrDefault()
-            If f.Modal AndAlso found IsNot Nothing Then
-                Prompts.Add(String.Join(" ", f.Controls.OfType(Of Label)().Select(Function(l) l.Text)))
+            If found Is Nothing AndAlso plain IsNot Nothing Then found = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text = answers.Peek())
+            If found IsNot Nothing Then
+                Prompts.Add(prompt)
                 answers.Dequeue()
                 found.PerformClick()
                 Return
