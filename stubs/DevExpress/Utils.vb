@@ -33,10 +33,8 @@ Namespace DevExpress.Utils
 
     Public Class AppearanceOptions
         Public Property UseBackColor As Boolean
-        Public Property UseForeColor As Boolean
         Public Property UseFont As Boolean
         Public Property UseImage As Boolean
-        Public Property UseTextOptions As Boolean
     End Class
 
     Public Class AppearanceObject
@@ -183,7 +181,6 @@ Namespace DevExpress.Data
         Public ReadOnly Property ControllerRow As Integer
     End Class
 
-    Public Delegate Sub SelectionChangedEventHandler(sender As Object, e As SelectionChangedEventArgs)
 End Namespace
 
 Namespace DevExpress.Data.Filtering

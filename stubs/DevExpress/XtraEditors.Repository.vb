@@ -90,11 +90,9 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Class ChangingEventArgs
         Inherits CancelEventArgs
-        Public Sub New(oldValue As Object, newValue As Object)
-            Me.OldValue = oldValue
+        Public Sub New(newValue As Object)
             Me.NewValue = newValue
         End Sub
-        Public ReadOnly Property OldValue As Object
         Public Property NewValue As Object
     End Class
     Public Delegate Sub ChangingEventHandler(sender As Object, e As ChangingEventArgs)
@@ -339,15 +337,6 @@ Namespace DevExpress.XtraEditors.Repository
             Events.AddHandler(editValueChangingKey, item.Events(editValueChangingKey))
             OnPropertiesChanged()
         End Sub
-
-        ' Makes a new editor of this item's registered kind that uses a copy of these settings.
-        Public Function CreateEditor() As BaseEdit
-            Dim info = EditorRegistrationInfo.Default.Editors(EditorTypeName)
-            If info Is Nothing OrElse info.EditorType Is Nothing Then Return Nothing
-            Dim edit = CType(Activator.CreateInstance(info.EditorType), BaseEdit)
-            edit.Properties.Assign(Me)
-            Return edit
-        End Function
 
         ' The text an editor shows for a value: NullText for no value, else the display format.
         Public Overridable Function GetDisplayText(editValue As Object) As String

@@ -99,7 +99,7 @@ Namespace DevExpress.XtraEditors
                 If updateText AndAlso lockText = 0 Then Me.UpdateText()
                 Return True
             End If
-            Dim e As New ChangingEventArgs(fEditValue, value)
+            Dim e As New ChangingEventArgs(value)
             Properties.RaiseEditValueChanging(e)
             RaiseEvent EditValueChanging(Me, e)
             If e.Cancel Then

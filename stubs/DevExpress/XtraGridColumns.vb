@@ -25,7 +25,6 @@ Namespace DevExpress.XtraGrid.Columns
                 If Owner IsNot Nothing Then Owner.Changed()
             End Set
         End Property
-        Public Property AllowEdit As Boolean = True
     End Class
 
     Public Class OptionsColumnFilter

@@ -28,12 +28,6 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Public Class FocusedRowChangedEventArgs
         Inherits EventArgs
-        Public Sub New(prevFocusedRowHandle As Integer, focusedRowHandle As Integer)
-            Me.PrevFocusedRowHandle = prevFocusedRowHandle
-            Me.FocusedRowHandle = focusedRowHandle
-        End Sub
-        Public ReadOnly Property PrevFocusedRowHandle As Integer
-        Public ReadOnly Property FocusedRowHandle As Integer
     End Class
     Public Delegate Sub FocusedRowChangedEventHandler(sender As Object, e As FocusedRowChangedEventArgs)
 
@@ -53,23 +47,16 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Public Class CustomColumnDataEventArgs
         Inherits EventArgs
-        Public Sub New(column As GridColumn, listSourceRowIndex As Integer, row As Object, value As Object, isGetData As Boolean)
+        Public Sub New(column As GridColumn, row As Object, value As Object, isGetData As Boolean)
             Me.Column = column
-            Me.ListSourceRowIndex = listSourceRowIndex
             Me.Row = row
             Me.Value = value
             Me.IsGetData = isGetData
         End Sub
         Public ReadOnly Property Column As GridColumn
-        Public ReadOnly Property ListSourceRowIndex As Integer
         Public ReadOnly Property Row As Object
         Public Property Value As Object
         Public ReadOnly Property IsGetData As Boolean
-        Public ReadOnly Property IsSetData As Boolean
-            Get
-                Return Not IsGetData
-            End Get
-        End Property
     End Class
     Public Delegate Sub CustomColumnDataEventHandler(sender As Object, e As CustomColumnDataEventArgs)
 
@@ -347,7 +334,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 End If
                 Dim stored As Object = Nothing
                 col.UnboundValues.TryGetValue(RowKey(item), stored)
-                Dim e As New CustomColumnDataEventArgs(col, listIndex, item, stored, True)
+                Dim e As New CustomColumnDataEventArgs(col, item, stored, True)
                 RaiseEvent CustomUnboundColumnData(Me, e)
                 Return e.Value
             End If
@@ -433,7 +420,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             If column IsNot Nothing AndAlso column.IsUnbound Then
                 If column.UnboundExpression <> "" Then Return
                 column.UnboundValues(RowKey(item)) = value
-                RaiseEvent CustomUnboundColumnData(Me, New CustomColumnDataEventArgs(column, rowsMap(rowHandle), item, value, False))
+                RaiseEvent CustomUnboundColumnData(Me, New CustomColumnDataEventArgs(column, item, value, False))
             Else
                 Dim p = If(props Is Nothing, Nothing, props.Find(If(column IsNot Nothing, column.FieldName, fieldName), True))
                 If p Is Nothing Then Return
@@ -479,7 +466,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 End Try
             End If
             RequestSync(False)
-            If old <> h Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(old, h))
+            If old <> h Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs())
         End Sub
 
         Private Sub RaiseInvalidRow(rowHandle As Integer, ex As Exception)

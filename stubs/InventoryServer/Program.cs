@@ -81,10 +81,6 @@ namespace InventoryServer
                 case "trial":
                     return Fail("Сервер лицензий отказал в запросе");
                 case "utils":
-                    if (method == "get_version")
-                        return "{\"status\":\"ok\",\"result\":\"1.0.0.0\"}";
-                    if (method == "get_driver_download_title")
-                        return "{\"status\":\"ok\",\"result\":\"Установить драйвер\"}";
                     return Fail("Неизвестный метод");
                 default:
                     return Fail("Неизвестный адрес");

@@ -323,8 +323,9 @@ Class Session
                         EnvChange(9, BBin({}), BBin(BitConverter.GetBytes(tranId)))
                         tranId = 0
                     Else
+                        Dim id = tranId
                         Rollback()
-                        EnvChange(10, BBin({}), BBin(BitConverter.GetBytes(0L)))
+                        EnvChange(10, BBin({}), BBin(BitConverter.GetBytes(id)))
                     End If
                 Case Else
                     Throw New SqlError(50000, "unsupported transaction manager request " & req)

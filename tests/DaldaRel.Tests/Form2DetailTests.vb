@@ -2,10 +2,14 @@ Imports System.Reflection
 
 ''' <summary>Form2's detail rows (Tab1 con, Tab2 con_copy), driven through the detail toolbar "Chi tiết".</summary>
 Public Class Form2DetailTests
+    Private Shared Sub OneMaster()
+        EmptyDatabase()
+        Sql("INSERT INTO dbo.cha (ma, ten) VALUES (@p0, @p1)", "A1", "Một")
+    End Sub
+
     <Fact>
     Public Sub NewDetailRowsInBothTabsAreSavedWithTheMaster()
-        EmptyDatabase()
-        Sql("INSERT INTO dbo.cha (ma, ten) VALUES ('A1', N'Một')")
+        OneMaster()
         Using f = OpenForm2()
             Click(f, "RibbonControl", "SỬA")
             For Each t In {0, 1}
@@ -17,8 +21,8 @@ Public Class Form2DetailTests
             Next
             Answer("Yes")
             Click(f, "RibbonControl", "LƯU")
-            Assert.Equal("A1", Sql("SELECT ma FROM dbo.con WHERE ten = N'dòng 0'"))
-            Assert.Equal("A1", Sql("SELECT ma FROM con_copy WHERE ten = N'dòng 1'"))
+            Assert.Equal("A1", Sql("SELECT ma FROM dbo.con WHERE ten = @p0", "dòng 0"))
+            Assert.Equal("A1", Sql("SELECT ma FROM con_copy WHERE ten = @p0", "dòng 1"))
         End Using
     End Sub
 
@@ -37,17 +41,16 @@ Public Class Form2DetailTests
             TypeInCell(f, 1, tab1.FocusedRowHandle, "ten", "con của B1")
             Answer("Yes")
             Click(f, "RibbonControl", "LƯU")
-            Assert.Equal("B1", Sql("SELECT ma FROM dbo.con WHERE ten = N'con của B1'"))
+            Assert.Equal("B1", Sql("SELECT ma FROM dbo.con WHERE ten = @p0", "con của B1"))
         End Using
     End Sub
 
     <Fact>
     Public Sub DeleteDetailRowAsksAndTheRowIsGoneAfterSave()
-        EmptyDatabase()
-        Sql("INSERT INTO dbo.cha (ma, ten) VALUES ('A1', N'Một')")
-        Sql("INSERT INTO dbo.con (ma, ten) VALUES ('A1', N'c1')")
-        Sql("INSERT INTO dbo.con (ma, ten) VALUES ('A1', N'c2')")
-        Sql("INSERT INTO con_copy (ma, ten) VALUES ('A1', N'k1')")
+        OneMaster()
+        Sql("INSERT INTO dbo.con (ma, ten) VALUES (@p0, @p1)", "A1", "c1")
+        Sql("INSERT INTO dbo.con (ma, ten) VALUES (@p0, @p1)", "A1", "c2")
+        Sql("INSERT INTO con_copy (ma, ten) VALUES (@p0, @p1)", "A1", "k1")
         Using f = OpenForm2()
             Click(f, "RibbonControl", "SỬA")
             Part(f, "TabbedControlGroupChiTiet").SelectedTabPageIndex = 0
@@ -62,16 +65,16 @@ Public Class Form2DetailTests
             Assert.StartsWith("Bạn có muốn xóa '", Prompts.Last())
             Answer("Yes")
             Click(f, "RibbonControl", "LƯU")
-            Assert.Equal("c1", Sql("SELECT group_concat(ten) FROM dbo.con"))
+            Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM dbo.con")))
+            Assert.Equal("c1", Sql("SELECT ten FROM dbo.con"))
             Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM con_copy")))
         End Using
     End Sub
 
     <Fact>
     Public Sub CancelDetailChangesAsksAndRejectsThem()
-        EmptyDatabase()
-        Sql("INSERT INTO dbo.cha (ma, ten) VALUES ('A1', N'Một')")
-        Sql("INSERT INTO con_copy (ma, ten) VALUES ('A1', N'k1')")
+        OneMaster()
+        Sql("INSERT INTO con_copy (ma, ten) VALUES (@p0, @p1)", "A1", "k1")
         Using f = OpenForm2()
             Click(f, "RibbonControl", "SỬA")
             Part(f, "TabbedControlGroupChiTiet").SelectedTabPageIndex = 1
@@ -91,10 +94,9 @@ Public Class Form2DetailTests
 
     <Fact>
     Public Sub EditingGiaTakesTheExtraColumnOfItsRowInBothTabs()
-        EmptyDatabase()
-        Sql("INSERT INTO dbo.cha (ma, ten) VALUES ('A1', N'Một')")
-        Sql("INSERT INTO dbo.con (ma, ten, id) VALUES ('A1', N'c3', 3)")
-        Sql("INSERT INTO con_copy (ma, ten, id) VALUES ('A1', N'k3', 3)")
+        OneMaster()
+        Sql("INSERT INTO dbo.con (ma, ten, id) VALUES (@p0, @p1, @p2)", "A1", "c3", 3)
+        Sql("INSERT INTO con_copy (ma, ten, id) VALUES (@p0, @p1, @p2)", "A1", "k3", 3)
         Using f = OpenForm2()
             Click(f, "RibbonControl", "SỬA")
             For Each t In {0, 1}
@@ -105,8 +107,8 @@ Public Class Form2DetailTests
             Assert.Equal(594D, Part(f, "IGridViewChiTiet02").GetRowCellValue(0, "gia_1"))
             Answer("Yes")
             Click(f, "RibbonControl", "LƯU")
-            Assert.Equal(60D, Sql("SELECT gia FROM dbo.con WHERE id = 3"))
-            Assert.Equal(594D, Sql("SELECT gia_1 FROM con_copy WHERE id = 3"))
+            Assert.Equal(60D, Sql("SELECT gia FROM dbo.con WHERE id = @p0", 3))
+            Assert.Equal(594D, Sql("SELECT gia_1 FROM con_copy WHERE id = @p0", 3))
         End Using
     End Sub
 

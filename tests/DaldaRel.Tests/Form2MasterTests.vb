@@ -14,10 +14,10 @@ Public Class Form2MasterTests
 
     Private Sub TwoMasters()
         EmptyDatabase()
-        Sql("INSERT INTO dbo.cha (ma, ten) VALUES ('A1', N'Một')")
-        Sql("INSERT INTO dbo.cha (ma, ten) VALUES ('A2', N'Hai')")
-        Sql("INSERT INTO dbo.con (ma, ten, gia) VALUES ('A1', N'con A1', 2)")
-        Sql("INSERT INTO con_copy (ma, ten, gia_1) VALUES ('A1', N'bản sao A1', 3)")
+        Sql("INSERT INTO dbo.cha (ma, ten) VALUES (@p0, @p1)", "A1", "Một")
+        Sql("INSERT INTO dbo.cha (ma, ten) VALUES (@p0, @p1)", "A2", "Hai")
+        Sql("INSERT INTO dbo.con (ma, ten, gia) VALUES (@p0, @p1, @p2)", "A1", "con A1", 2)
+        Sql("INSERT INTO con_copy (ma, ten, gia_1) VALUES (@p0, @p1, @p2)", "A1", "bản sao A1", 3)
     End Sub
 
     <Fact>
@@ -80,7 +80,7 @@ Public Class Form2MasterTests
             Answer("Yes")
             Click(f, "LƯU")
             Assert.Contains("Bạn có muốn 'Lưu' không ?", Prompts.Last())
-            Dim id = CInt(Sql("SELECT id FROM dbo.cha WHERE ma = 'B1' AND ten = 'Ba'"))
+            Dim id = CInt(Sql("SELECT id FROM dbo.cha WHERE ma = @p0 AND ten = @p1", "B1", "Ba"))
             Assert.Equal(id, CInt(Part(f, "IGridViewDs01").GetRowCellValue(2, "id")))
             Assert.True(Part(f, "MaITextEdit").MaskBox.ReadOnly)
         End Using
@@ -94,7 +94,7 @@ Public Class Form2MasterTests
             Type(f, "TenITextEdit", "Một sửa")
             Answer("Yes")
             Click(f, "LƯU")
-            Assert.Equal("Một sửa", Sql("SELECT ten FROM dbo.cha WHERE ma = 'A1'"))
+            Assert.Equal("Một sửa", Sql("SELECT ten FROM dbo.cha WHERE ma = @p0", "A1"))
         End Using
     End Sub
 
@@ -107,7 +107,7 @@ Public Class Form2MasterTests
             Click(f, "HỦY THAY ĐỔI")
             Assert.Equal("Một", Part(f, "TenITextEdit").EditValue)
             Assert.Equal("Một", Part(f, "IGridViewDs01").GetRowCellValue(0, "ten"))
-            Assert.Equal("Một", Sql("SELECT ten FROM dbo.cha WHERE ma = 'A1'"))
+            Assert.Equal("Một", Sql("SELECT ten FROM dbo.cha WHERE ma = @p0", "A1"))
         End Using
     End Sub
 
@@ -115,8 +115,8 @@ Public Class Form2MasterTests
     Public Sub RefreshReloadsFromTheDatabase()
         TwoMasters()
         Using f = OpenForm2()
-            Sql("UPDATE dbo.cha SET ten = N'Một mới' WHERE ma = 'A1'")
-            Sql("INSERT INTO dbo.con (ma, ten, gia) VALUES ('A1', N'con mới', 4)")
+            Sql("UPDATE dbo.cha SET ten = @p0 WHERE ma = @p1", "Một mới", "A1")
+            Sql("INSERT INTO dbo.con (ma, ten, gia) VALUES (@p0, @p1, @p2)", "A1", "con mới", 4)
             Click(f, "LÀM TƯƠI")
             Assert.Equal("Một mới", Part(f, "TenITextEdit").EditValue)
             Assert.Equal(2, CInt(Part(f, "IGridViewChiTiet01").RowCount))
@@ -131,7 +131,7 @@ Public Class Form2MasterTests
             Answer("Yes")
             Click(f, "XÓA")
             Assert.Contains("Bạn có muốn 'Xóa' không ?", Prompts.Last())
-            Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM dbo.cha WHERE ma = 'A1'")))
+            Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM dbo.cha WHERE ma = @p0", "A1")))
             Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM dbo.con")))
             Assert.Equal(1, CInt(Part(f, "IGridViewDs01").RowCount))
             Assert.Equal("A2", Part(f, "MaITextEdit").EditValue)
@@ -161,7 +161,7 @@ Public Class Form2MasterTests
         Answer("Yes")
         Click(f, "THOÁT")
         Assert.True(f.IsDisposed)
-        Assert.Equal("Một thoát", Sql("SELECT ten FROM dbo.cha WHERE ma = 'A1'"))
+        Assert.Equal("Một thoát", Sql("SELECT ten FROM dbo.cha WHERE ma = @p0", "A1"))
     End Sub
 
     <Fact>
@@ -179,6 +179,6 @@ Public Class Form2MasterTests
         f.Close()
         Pump()
         Assert.True(f.IsDisposed)
-        Assert.Equal("Một đóng", Sql("SELECT ten FROM dbo.cha WHERE ma = 'A1'"))
+        Assert.Equal("Một đóng", Sql("SELECT ten FROM dbo.cha WHERE ma = @p0", "A1"))
     End Sub
 End Class

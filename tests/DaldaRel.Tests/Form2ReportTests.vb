@@ -6,9 +6,9 @@ Public Class Form2ReportTests
 
     Private Shared Sub ThreeMasters()
         EmptyDatabase()
-        Sql("INSERT INTO dbo.cha (ma, ten, ngay, gia) VALUES ('A1', N'Một', @p0, 15)", Day1)
-        Sql("INSERT INTO dbo.cha (ma, ten, ngay, gia) VALUES ('A2', N'Hai', @p0, 7)", Day2)
-        Sql("INSERT INTO dbo.cha (ma, ten, ngay, gia) VALUES ('B3', N'Ba', @p0, 9)", Day3)
+        Sql("INSERT INTO dbo.cha (ma, ten, ngay, gia) VALUES (@p0, @p1, @p2, @p3)", "A1", "Một", Day1, 15)
+        Sql("INSERT INTO dbo.cha (ma, ten, ngay, gia) VALUES (@p0, @p1, @p2, @p3)", "A2", "Hai", Day2, 7)
+        Sql("INSERT INTO dbo.cha (ma, ten, ngay, gia) VALUES (@p0, @p1, @p2, @p3)", "B3", "Ba", Day3, 9)
     End Sub
 
     <Fact>
@@ -38,7 +38,7 @@ Public Class Form2ReportTests
     <Fact>
     Public Sub ReportButtonPreviewsTheDetailRowsOfTheMaster()
         ThreeMasters()
-        Sql("INSERT INTO dbo.con (ma, ten, gia) VALUES ('A1', N'con của A1', 2)")
+        Sql("INSERT INTO dbo.con (ma, ten, gia) VALUES (@p0, @p1, @p2)", "A1", "con của A1", 2)
         Using f = OpenForm2()
             Dim ribbon = f.Controls.OfType(Of RibbonControl)().First()
             ribbon.ToolStrip.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "BÁO CÁO").PerformClick()
@@ -98,8 +98,8 @@ Public Class Form2ReportTests
     Public Sub CustomerLookupListsTheCustomersAndPicksOne()
         EmptyDatabase()
         Sql("DELETE FROM dbo.dmkhachhang")
-        Sql("INSERT INTO dbo.dmkhachhang (ma, ten) VALUES ('KH1', N'Công ty An')")
-        Sql("INSERT INTO dbo.dmkhachhang (ma, ten) VALUES ('KH2', N'Công ty Bình')")
+        Sql("INSERT INTO dbo.dmkhachhang (ma, ten) VALUES (@p0, @p1)", "KH1", "Công ty An")
+        Sql("INSERT INTO dbo.dmkhachhang (ma, ten) VALUES (@p0, @p1)", "KH2", "Công ty Bình")
         Using f = OpenForm2()
             Dim lookup = Part(Part(f, "XtraUserControl11"), "ISearchLookupEdit1")
             lookup.ShowPopup()
