@@ -8,10 +8,7 @@ Namespace DevExpress.Utils
     End Enum
 
     Public Enum FormatType
-        None = 0
-        Numeric = 1
         DateTime = 2
-        Custom = 3
     End Enum
 
     Public Class FormatInfo
@@ -40,7 +37,6 @@ Namespace DevExpress.Utils
     Public Class AppearanceObject
         Public Property BackColor As Color
         Public Property BackColor2 As Color
-        Public Property ForeColor As Color
         Public Property Font As Font
         Public Property Image As Image
         Public ReadOnly Property Options As New AppearanceOptions
@@ -60,15 +56,9 @@ Namespace DevExpress.Utils
     Public Class ImageCollection
         Inherits Component
         Implements ISupportInitialize
-        Public Sub New()
-        End Sub
-        Public Sub New(container As IContainer)
-            If container IsNot Nothing Then container.Add(Me)
-        End Sub
         Public Property ImageStream As ImageCollectionStreamer
         Public ReadOnly Property Images As New ImageCollectionImages()
         Public Sub InsertImage(image As Image, name As String, resourceType As Type, index As Integer)
-            If image IsNot Nothing Then Images.Insert(index, image, name)
         End Sub
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -79,9 +69,6 @@ Namespace DevExpress.Utils
     Public NotInheritable Class CategoryName
         Public Const Properties As String = "Properties"
         Public Const Behavior As String = "Behavior"
-        Public Const Appearance As String = "Appearance"
-        Public Const Data As String = "Data"
-        Public Const Events As String = "Events"
     End Class
 
     <AttributeUsage(AttributeTargets.All)>
@@ -92,31 +79,9 @@ Namespace DevExpress.Utils
         End Sub
     End Class
 
-    ''' <summary>The images of an ImageCollection, with their keys.</summary>
+    ''' <summary>The images of an ImageCollection (nothing reads them back).</summary>
     Public Class ImageCollectionImages
-        Private ReadOnly list As New List(Of Image)
-        Private ReadOnly keys As New List(Of String)
-        Public ReadOnly Property Count As Integer
-            Get
-                Return list.Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(index As Integer) As Image
-            Get
-                Return list(index)
-            End Get
-        End Property
-        Public Sub Insert(index As Integer, image As Image, key As String)
-            index = Math.Max(0, Math.Min(index, list.Count))
-            list.Insert(index, image)
-            keys.Insert(index, key)
-        End Sub
         Public Sub SetKeyName(index As Integer, name As String)
-            While keys.Count <= index
-                keys.Add("")
-                list.Add(Nothing)
-            End While
-            keys(index) = name
         End Sub
     End Class
 End Namespace
@@ -139,9 +104,6 @@ Namespace DevExpress.Utils.Menu
     Public Class DXMenuItemCollection
         Inherits Collections.ObjectModel.Collection(Of DXMenuItem)
     End Class
-
-    Public Interface IDXMenuManager
-    End Interface
 End Namespace
 
 Namespace DevExpress.LookAndFeel
@@ -153,22 +115,8 @@ End Namespace
 Namespace DevExpress.Data
     Public Enum UnboundColumnType
         Bound = 0
-        [Integer] = 1
         [Decimal] = 2
-        [DateTime] = 3
-        [String] = 4
         [Boolean] = 5
-        [Object] = 6
-    End Enum
-
-    Public Enum SummaryItemType
-        Sum = 0
-        Min = 1
-        Max = 2
-        Count = 3
-        Average = 4
-        Custom = 5
-        None = 6
     End Enum
 
     Public Class SelectionChangedEventArgs
@@ -191,7 +139,6 @@ Namespace DevExpress.Data.Filtering
 
     Public Enum BinaryOperatorType
         Equal = 0
-        NotEqual = 1
         Greater = 2
         Less = 3
         LessOrEqual = 4
@@ -223,7 +170,6 @@ Namespace DevExpress.Data.Filtering
             End Try
             Select Case OperatorType
                 Case BinaryOperatorType.Equal : Return c = 0
-                Case BinaryOperatorType.NotEqual : Return c <> 0
                 Case BinaryOperatorType.Greater : Return c > 0
                 Case BinaryOperatorType.Less : Return c < 0
                 Case BinaryOperatorType.LessOrEqual : Return c <= 0

@@ -5,31 +5,23 @@ Imports DevExpress.XtraBars.Ribbon
 
 Namespace DevExpress.XtraBars
     Public Enum BarButtonStyle
-        [Default] = 0
         Check = 1
     End Enum
 
     Public Enum BarItemVisibility
-        Always = 0
         Never = 1
     End Enum
 
     Public Enum BarItemLinkAlignment
-        [Default] = 0
         Left = 1
     End Enum
 
     Public Enum BarItemPaintStyle
-        [Default] = 0
         CaptionGlyph = 1
     End Enum
 
     Public Class ItemClickEventArgs
         Inherits EventArgs
-        Public Sub New(item As BarItem)
-            Me.Item = item
-        End Sub
-        Public ReadOnly Property Item As BarItem
     End Class
 
     Public Delegate Sub ItemClickEventHandler(sender As Object, e As ItemClickEventArgs)
@@ -104,7 +96,7 @@ Namespace DevExpress.XtraBars
 
         ' Like a WinForms button, a disabled item ignores the click.
         Public Sub PerformClick()
-            If Enabled Then RaiseEvent ItemClick(Me, New ItemClickEventArgs(Me))
+            If Enabled Then RaiseEvent ItemClick(Me, New ItemClickEventArgs())
         End Sub
 
         Protected Sub OnChanged()
@@ -218,17 +210,14 @@ End Namespace
 
 Namespace DevExpress.XtraBars.Ribbon
     Public Enum RibbonItemStyles
-        [Default] = 0
         Large = 1
     End Enum
 
     Public Enum ShowPageHeadersMode
-        [Default] = 0
         Show = 1
     End Enum
 
     Public Enum RibbonQuickAccessToolbarLocation
-        [Default] = 0
         Above = 1
     End Enum
 
@@ -240,7 +229,7 @@ Namespace DevExpress.XtraBars.Ribbon
     ' (groups and link containers are expanded in place), kept in step with Caption/Glyph/Enabled/Visibility.
     Public Class RibbonControl
         Inherits Control
-        Implements ISupportInitialize, DevExpress.Utils.Menu.IDXMenuManager
+        Implements ISupportInitialize
 
         Private ReadOnly strip As New ToolStrip
         Private ReadOnly watched As New List(Of BarItem)

@@ -10,14 +10,11 @@ Imports DevExpress.XtraGrid.Views.Grid
 
 Namespace DevExpress.XtraEditors.Controls
     Public Enum BorderStyles
-        [Default] = 0
         NoBorder = 1
-        Simple = 2
     End Enum
 
     Public Enum TextEditStyles
         Standard = 0
-        DisableTextEditor = 1
         HideTextEditor = 2
     End Enum
 
@@ -28,9 +25,7 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Enum ExceptionMode
         DisplayError = 0
-        ThrowException = 1
         NoAction = 2
-        Ignore = 3
     End Enum
 
     Public Class EditorButton
@@ -123,8 +118,6 @@ End Namespace
 
 Namespace DevExpress.XtraEditors.Mask
     Public Enum MaskType
-        None = 0
-        DateTime = 1
         Numeric = 2
     End Enum
 
@@ -137,7 +130,6 @@ End Namespace
 
 Namespace DevExpress.XtraEditors.DXErrorProvider
     Public Enum ValidationMode
-        [Default] = 0
         Auto = 1
         Manual = 2
     End Enum
@@ -145,8 +137,6 @@ Namespace DevExpress.XtraEditors.DXErrorProvider
     Public Class DXValidationProvider
         Inherits Component
         Implements ISupportInitialize
-        Public Sub New()
-        End Sub
         Public Sub New(container As IContainer)
             If container IsNot Nothing Then container.Add(Me)
         End Sub
@@ -708,8 +698,6 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class PersistentRepository
         Inherits Component
-        Public Sub New()
-        End Sub
         Public Sub New(container As IContainer)
             If container IsNot Nothing Then container.Add(Me)
         End Sub

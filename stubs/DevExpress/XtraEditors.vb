@@ -8,9 +8,7 @@ Imports DevExpress.XtraEditors.Repository
 
 Namespace DevExpress.XtraEditors
     Public Enum FindMode
-        [Default] = 0
         Always = 1
-        FindClick = 2
     End Enum
 
     ' The text box inside an editor. Tab moves past the whole editor.

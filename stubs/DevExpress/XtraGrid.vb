@@ -1,6 +1,6 @@
 ' Stands in for DevExpress: DevExpress.XtraGrid (GridControl), DevExpress.XtraGrid.Registrator and
 ' DevExpress.XtraGrid.Menu. GridControl is a UserControl hosting a DataGridView (rows filled by its
-' MainView), a find panel, an auto-filter row of TextBoxes and a footer line for the summaries.
+' MainView), a find panel and an auto-filter row of TextBoxes.
 Imports DevExpress.Utils
 Imports DevExpress.Utils.Menu
 Imports DevExpress.XtraEditors.Repository
@@ -21,7 +21,6 @@ Namespace DevExpress.XtraGrid
         Friend ReadOnly Dgv As GridDataGridView
         Private ReadOnly filterPanel As Panel
         Private ReadOnly findPanel As Panel
-        Private ReadOnly footer As Label
         Friend initCount As Integer
         Friend ActiveMenu As ContextMenuStrip
         Private fMainView As BaseView
@@ -45,9 +44,7 @@ Namespace DevExpress.XtraGrid
             AddHandler findBox.TextChanged, Sub(s, e) If CurView IsNot Nothing Then CurView.SetFindText(findBox.Text)
             findPanel.Controls.Add(findLabel)
             findPanel.Controls.Add(findBox)
-            footer = New Label With {.Name = "footer", .Dock = DockStyle.Bottom, .Height = 20, .Visible = False, .TextAlign = ContentAlignment.MiddleRight}
             Controls.Add(Dgv)
-            Controls.Add(footer)
             Controls.Add(filterPanel)
             Controls.Add(findPanel)
             AddHandler Dgv.CurrentCellChanged, Sub(s, e) If CurView IsNot Nothing Then CurView.DgvCurrentCellChanged()
@@ -239,19 +236,6 @@ Namespace DevExpress.XtraGrid
             End If
         End Sub
 
-        Friend Sub UpdateFooter(view As ColumnView)
-            Dim parts As New List(Of String)
-            If view.OptionsView.ShowFooter Then
-                For Each col In view.VisibleList()
-                    Dim si = col.SummaryItem
-                    If si.SummaryType = Data.SummaryItemType.None Then Continue For
-                    Dim fmt = If(si.DisplayFormat <> "", si.DisplayFormat, "{0}")
-                    parts.Add(If(col.Caption <> "", col.Caption, col.FieldName) & ": " & String.Format(fmt, si.SummaryValue))
-                Next
-            End If
-            footer.Text = String.Join("   ", parts)
-            footer.Visible = parts.Count > 0
-        End Sub
 #End Region
     End Class
 

@@ -8,8 +8,6 @@ Imports DevExpress.XtraGrid.Views.Base
 Namespace DevExpress.XtraGrid.Columns
     Public Enum AutoFilterCondition
         [Default] = 0
-        [Like] = 1
-        Equals = 2
         Contains = 3
     End Enum
 
@@ -32,8 +30,6 @@ Namespace DevExpress.XtraGrid.Columns
     End Class
 
     Public Class GridColumnSummaryItem
-        Public Property SummaryType As SummaryItemType = SummaryItemType.None
-        Public Property DisplayFormat As String = ""
         Public Property SummaryValue As Object
     End Class
 
@@ -165,10 +161,6 @@ Namespace DevExpress.XtraGrid.Columns
                 Select Case fUnboundType
                     Case UnboundColumnType.Boolean : Return GetType(Boolean)
                     Case UnboundColumnType.Decimal : Return GetType(Decimal)
-                    Case UnboundColumnType.Integer : Return GetType(Integer)
-                    Case UnboundColumnType.DateTime : Return GetType(DateTime)
-                    Case UnboundColumnType.String : Return GetType(String)
-                    Case UnboundColumnType.Object : Return GetType(Object)
                 End Select
                 Dim t As Type = Nothing
                 If fView IsNot Nothing Then t = fView.FieldType(fFieldName)
@@ -253,102 +245,23 @@ Namespace DevExpress.XtraGrid.Columns
         Public ReadOnly Property View As ColumnView
     End Class
 
-    ''' <summary>Evaluates "[field] * 10 + ([a] - [b]) / 2": fields, numbers, 'text', + - * / and ().
+    ''' <summary>Evaluates a product such as "[gia] * [id] * 10": field references and numbers joined by *.
     ''' A null operand makes the result Nothing.</summary>
-    Friend Class UnboundExpressionEvaluator
-        Private ReadOnly text As String
-        Private ReadOnly getValue As Func(Of String, Object)
-        Private pos As Integer
-
-        Private Sub New(text As String, getValue As Func(Of String, Object))
-            Me.text = text
-            Me.getValue = getValue
-        End Sub
-
+    Friend NotInheritable Class UnboundExpressionEvaluator
         Public Shared Function Evaluate(text As String, getValue As Func(Of String, Object)) As Object
-            Dim ev As New UnboundExpressionEvaluator(text, getValue)
-            Dim v = ev.ParseSum()
-            ev.SkipSpaces()
-            If ev.pos < text.Length Then Throw New FormatException("Bad expression: " & text)
-            Return v
-        End Function
-
-        Private Sub SkipSpaces()
-            While pos < text.Length AndAlso Char.IsWhiteSpace(text(pos))
-                pos += 1
-            End While
-        End Sub
-
-        Private Function Peek() As Char
-            SkipSpaces()
-            Return If(pos < text.Length, text(pos), ChrW(0))
-        End Function
-
-        Private Function ParseSum() As Object
-            Dim left = ParseProduct()
-            Do
-                Dim c = Peek()
-                If c <> "+"c AndAlso c <> "-"c Then Return left
-                pos += 1
-                left = Apply(c, left, ParseProduct())
-            Loop
-        End Function
-
-        Private Function ParseProduct() As Object
-            Dim left = ParseFactor()
-            Do
-                Dim c = Peek()
-                If c <> "*"c AndAlso c <> "/"c Then Return left
-                pos += 1
-                left = Apply(c, left, ParseFactor())
-            Loop
-        End Function
-
-        Private Function ParseFactor() As Object
-            Dim c = Peek()
-            If c = "("c Then
-                pos += 1
-                Dim v = ParseSum()
-                If Peek() <> ")"c Then Throw New FormatException("Missing ) in " & text)
-                pos += 1
-                Return v
-            ElseIf c = "-"c Then
-                pos += 1
-                Return Apply("-"c, 0D, ParseFactor())
-            ElseIf c = "["c Then
-                Dim close = text.IndexOf("]"c, pos)
-                If close < 0 Then Throw New FormatException("Missing ] in " & text)
-                Dim name = text.Substring(pos + 1, close - pos - 1)
-                pos = close + 1
-                Return getValue(name)
-            ElseIf c = "'"c Then
-                Dim close = text.IndexOf("'"c, pos + 1)
-                If close < 0 Then Throw New FormatException("Missing ' in " & text)
-                Dim s = text.Substring(pos + 1, close - pos - 1)
-                pos = close + 1
-                Return s
-            Else
-                Dim start = pos
-                While pos < text.Length AndAlso (Char.IsDigit(text(pos)) OrElse text(pos) = "."c)
-                    pos += 1
-                End While
-                If start = pos Then Throw New FormatException("Bad expression: " & text)
-                Return Decimal.Parse(text.Substring(start, pos - start), Globalization.CultureInfo.InvariantCulture)
-            End If
-        End Function
-
-        Private Shared Function Apply(op As Char, a As Object, b As Object) As Object
-            If a Is Nothing OrElse IsDBNull(a) OrElse b Is Nothing OrElse IsDBNull(b) Then Return Nothing
-            If op = "+"c AndAlso (TypeOf a Is String OrElse TypeOf b Is String) Then Return a.ToString() & b.ToString()
-            Dim x = Convert.ToDecimal(a), y = Convert.ToDecimal(b)
-            Select Case op
-                Case "+"c : Return x + y
-                Case "-"c : Return x - y
-                Case "*"c : Return x * y
-                Case Else
-                    If y = 0D Then Return Nothing
-                    Return x / y
-            End Select
+            Dim result = 1D
+            For Each part In text.Split("*"c)
+                Dim s = part.Trim()
+                Dim v As Object
+                If s.StartsWith("[") AndAlso s.EndsWith("]") Then
+                    v = getValue(s.Substring(1, s.Length - 2))
+                Else
+                    v = Decimal.Parse(s, Globalization.CultureInfo.InvariantCulture)
+                End If
+                If v Is Nothing OrElse IsDBNull(v) Then Return Nothing
+                result *= Convert.ToDecimal(v)
+            Next
+            Return result
         End Function
     End Class
 End Namespace

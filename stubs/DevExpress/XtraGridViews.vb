@@ -248,7 +248,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             Try
                 Select Case e.ListChangedType
                     Case ListChangedType.ItemChanged
-                        UpdateTotals()
                         RequestSync(True)
                     Case ListChangedType.PropertyDescriptorAdded, ListChangedType.PropertyDescriptorChanged, ListChangedType.PropertyDescriptorDeleted
                         pendingColumns = True
@@ -273,7 +272,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             If nprops IsNot Nothing AndAlso (props Is Nothing OrElse nprops.Count <> props.Count) Then pendingColumns = True
             props = nprops
             RebuildMap()
-            UpdateTotals()
             Dim h = XGrid.InvalidRowHandle
             If bs IsNot Nothing AndAlso rowsMap.Count > 0 Then
                 h = rowsMap.IndexOf(bs.Position)
@@ -389,10 +387,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return ValueByName(item, rowsMap(rowHandle), fieldName)
         End Function
 
-        Public Function GetFocusedRowCellValue(column As GridColumn) As Object
-            Return GetRowCellValue(focusedHandle, column)
-        End Function
-
         Public Function GetFocusedRowCellValue(fieldName As String) As Object
             Return GetRowCellValue(focusedHandle, fieldName)
         End Function
@@ -409,10 +403,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             SetRowCellValue(focusedHandle, column, value)
         End Sub
 
-        Public Sub SetFocusedRowCellValue(fieldName As String, value As Object)
-            SetRowCellValue(focusedHandle, fieldName, value)
-        End Sub
-
         ''' <summary>Writes a cell and raises CellValueChanged (column may be Nothing for a field with no column).</summary>
         Private Sub SetValueCore(rowHandle As Integer, column As GridColumn, fieldName As String, value As Object)
             Dim item = ItemOf(rowHandle)
@@ -426,7 +416,6 @@ Namespace DevExpress.XtraGrid.Views.Base
                 If p Is Nothing Then Return
                 p.SetValue(item, ConvertValue(value, p.PropertyType, TypeOf item Is DataRowView))
             End If
-            UpdateTotals()
             RequestSync(True)
             If column IsNot Nothing Then RaiseEvent CellValueChanged(Me, New CellValueChangedEventArgs(rowHandle, column, value))
         End Sub
@@ -679,37 +668,12 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>The criterion for an auto-filter text: Contains (or Like) match, else equality.</summary>
         Protected Overridable Function CreateAutoFilterCriterion(column As GridColumn, condition As AutoFilterCondition, _value As Object, strVal As String) As CriteriaOperator
-            If condition = AutoFilterCondition.Contains OrElse condition = AutoFilterCondition.Like OrElse
+            If condition = AutoFilterCondition.Contains OrElse
                (condition = AutoFilterCondition.Default AndAlso (column.ColumnType Is GetType(String) OrElse column.ColumnType Is GetType(Object))) Then
                 Return New BinaryOperator(column.FieldName, "%" & strVal & "%", BinaryOperatorType.Like)
             End If
             Return New BinaryOperator(column.FieldName, _value, BinaryOperatorType.Equal)
         End Function
-
-        Friend Sub UpdateTotals()
-            For Each col In fColumns
-                Dim si = col.SummaryItem
-                If si.SummaryType = SummaryItemType.None OrElse si.SummaryType = SummaryItemType.Custom Then Continue For
-                Dim values As New List(Of Object)
-                For h = 0 To rowsMap.Count - 1
-                    Dim v = GetRowCellValue(h, col)
-                    If v IsNot Nothing AndAlso Not IsDBNull(v) Then values.Add(v)
-                Next
-                Select Case si.SummaryType
-                    Case SummaryItemType.Count
-                        si.SummaryValue = rowsMap.Count
-                    Case SummaryItemType.Sum
-                        si.SummaryValue = values.Sum(Function(v) Convert.ToDecimal(v))
-                    Case SummaryItemType.Average
-                        si.SummaryValue = If(values.Count = 0, Nothing, CObj(values.Average(Function(v) Convert.ToDecimal(v))))
-                    Case SummaryItemType.Min
-                        si.SummaryValue = If(values.Count = 0, Nothing, values.Min())
-                    Case SummaryItemType.Max
-                        si.SummaryValue = If(values.Count = 0, Nothing, values.Max())
-                End Select
-            Next
-            If IsShown Then fGrid.UpdateFooter(Me)
-        End Sub
 
         Public Sub SaveLayoutToXml(xmlFile As String)
             Using w = XmlWriter.Create(xmlFile, New XmlWriterSettings With {.Indent = True})
@@ -805,7 +769,6 @@ Namespace DevExpress.XtraGrid.Views.Base
                     End If
                     If focusedCol Is Nothing Then focusedCol = TryCast(dgv.Columns(c).Tag, GridColumn)
                 End If
-                fGrid.UpdateFooter(Me)
             Catch ex As InvalidOperationException
                 pendingRows = True
             Finally
@@ -973,23 +936,15 @@ End Namespace
 Namespace DevExpress.XtraGrid.Views.Grid
     Public Enum NewItemRowPosition
         None = 0
-        Top = 1
         Bottom = 2
     End Enum
 
     Public Enum GridMenuType
-        User = 0
-        Summary = 1
         Column = 2
-        Group = 3
-        Row = 4
     End Enum
 
     Public Enum DrawFocusRectStyle
-        None = 0
-        CellFocus = 1
         RowFocus = 2
-        RowFullFocus = 3
     End Enum
 
     Public Class ColumnViewOptionsBehavior
@@ -1009,7 +964,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
     Public Class GridOptionsView
         Friend Owner As Base.ColumnView
         Private fNewItemRowPosition As NewItemRowPosition
-        Private fShowAutoFilterRow, fShowFooter As Boolean
+        Private fShowAutoFilterRow As Boolean
         Public Property NewItemRowPosition As NewItemRowPosition
             Get
                 Return fNewItemRowPosition
@@ -1029,14 +984,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Set
         End Property
         Public Property ShowFooter As Boolean
-            Get
-                Return fShowFooter
-            End Get
-            Set(value As Boolean)
-                fShowFooter = value
-                If Owner IsNot Nothing Then Owner.OptionsChanged()
-            End Set
-        End Property
         Public Property EnableAppearanceOddRow As Boolean
         Public Property EnableAppearanceEvenRow As Boolean
         Public Property ColumnAutoWidth As Boolean = True
@@ -1153,7 +1100,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public ReadOnly Property Appearance As New GridViewAppearances
         Public Property ViewCaption As String = ""
-        Public Property FocusRectStyle As DrawFocusRectStyle = DrawFocusRectStyle.CellFocus
+        Public Property FocusRectStyle As DrawFocusRectStyle
 
         Public Property IndicatorWidth As Integer
             Get
@@ -1218,15 +1165,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Function
 
         Public Sub UpdateSummary()
-            UpdateTotals()
         End Sub
 
         Public Sub UpdateTotalSummary()
-            UpdateTotals()
         End Sub
 
         Public Sub UpdateGroupSummary()
-            UpdateTotals()
         End Sub
     End Class
 End Namespace

@@ -17,7 +17,6 @@ End Namespace
 
 Namespace DevExpress.XtraLayout
     Public Enum SizeConstraintsType
-        [Default] = 0
         Custom = 1
     End Enum
 

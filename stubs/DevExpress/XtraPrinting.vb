@@ -7,7 +7,6 @@ Imports DevExpress.LookAndFeel
 
 Namespace DevExpress.XtraPrinting
     Public Enum BrickAlignment
-        None = 0
         Near = 1
         Center = 2
         Far = 3
@@ -77,11 +76,6 @@ Namespace DevExpress.XtraPrinting
 
     Public Class PageFooterArea
         Inherits PageArea
-        Public Sub New()
-        End Sub
-        Public Sub New(content As String(), font As Font, lineAlignment As BrickAlignment)
-            MyBase.New(content, font, lineAlignment)
-        End Sub
     End Class
 
     Public Class PageHeaderFooter

@@ -7,7 +7,6 @@ End Namespace
 Namespace DevExpress.XtraVerticalGrid
     Public Enum LayoutViewStyle
         BandsView = 0
-        SingleRecordView = 1
     End Enum
 
     Public Enum VGridState

@@ -9,12 +9,6 @@ using System.Windows.Markup;
 
 [assembly: XmlnsDefinition("http://metro.mahapps.com/winfx/xaml/controls", "MahApps.Metro.Controls")]
 
-namespace MahApps.Metro
-{
-    /// <summary>Theme switching; InventoryControl only imports this namespace.</summary>
-    public static class ThemeManager { }
-}
-
 namespace MahApps.Metro.Controls.Dialogs
 {
     /// <summary>Metro dialogs; InventoryControl only imports this namespace.</summary>
