@@ -272,9 +272,7 @@ Namespace DevExpress.XtraEditors.Popup
 
     Public Class CustomBlobPopupFormViewInfo
         Public Sub New(form As PopupBaseForm)
-            Me.Form = form
         End Sub
-        Public ReadOnly Property Form As PopupBaseForm
     End Class
 End Namespace
 

@@ -94,12 +94,10 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Class InvalidValueExceptionEventArgs
         Inherits EventArgs
-        Public Sub New(errorText As String, value As Object)
+        Public Sub New(errorText As String)
             Me.ErrorText = errorText
-            Me.Value = value
         End Sub
         Public Property ErrorText As String
-        Public ReadOnly Property Value As Object
         Public Property ExceptionMode As ExceptionMode = ExceptionMode.DisplayError
     End Class
     Public Delegate Sub InvalidValueExceptionEventHandler(sender As Object, e As InvalidValueExceptionEventArgs)
@@ -167,18 +165,10 @@ Namespace DevExpress.XtraEditors.Registrator
             Me.Name = name
             Me.EditorType = editorType
             Me.RepositoryItemType = repositoryItemType
-            Me.ViewInfoType = viewInfoType
-            Me.Painter = painter
-            Me.DesignTimeVisible = designTimeVisible
-            Me.Image = image
         End Sub
         Public ReadOnly Property Name As String
         Public ReadOnly Property EditorType As Type
         Public ReadOnly Property RepositoryItemType As Type
-        Public ReadOnly Property ViewInfoType As Type
-        Public ReadOnly Property Painter As BaseEditPainter
-        Public ReadOnly Property DesignTimeVisible As Boolean
-        Public ReadOnly Property Image As Object
     End Class
 
     ' Registered editors by name; adding a name again replaces the earlier entry.

@@ -304,17 +304,12 @@ End Namespace
 
 Namespace DevExpress.XtraGrid.Menu
     Public Class GridViewMenu
-        Public Sub New(view As GridView)
-            Me.View = view
-        End Sub
-        Public ReadOnly Property View As GridView
         Public ReadOnly Property Items As New DXMenuItemCollection
     End Class
 
     Public Class GridViewColumnMenu
         Inherits GridViewMenu
-        Public Sub New(view As GridView, column As GridColumn)
-            MyBase.New(view)
+        Public Sub New(column As GridColumn)
             Me.Column = column
         End Sub
         Public ReadOnly Property Column As GridColumn

@@ -33,13 +33,9 @@ Namespace DevExpress.XtraGrid.Views.Base
 
     Public Class InvalidRowExceptionEventArgs
         Inherits EventArgs
-        Public Sub New(rowHandle As Integer, exception As Exception)
-            Me.RowHandle = rowHandle
-            Me.Exception = exception
+        Public Sub New(exception As Exception)
             ErrorText = exception.Message
         End Sub
-        Public ReadOnly Property RowHandle As Integer
-        Public ReadOnly Property Exception As Exception
         Public Property ErrorText As String
         Public Property ExceptionMode As ExceptionMode = ExceptionMode.DisplayError
     End Class
@@ -449,7 +445,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Try
                     bs.Position = rowsMap(h)
                 Catch ex As Exception
-                    RaiseInvalidRow(old, ex)
+                    RaiseInvalidRow(ex)
                 Finally
                     syncingPosition = False
                 End Try
@@ -458,8 +454,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             If old <> h Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs())
         End Sub
 
-        Private Sub RaiseInvalidRow(rowHandle As Integer, ex As Exception)
-            Dim e As New InvalidRowExceptionEventArgs(rowHandle, ex)
+        Private Sub RaiseInvalidRow(ex As Exception)
+            Dim e As New InvalidRowExceptionEventArgs(ex)
             RaiseEvent InvalidRowException(Me, e)
             If e.ExceptionMode = ExceptionMode.DisplayError Then
                 MessageBox.Show(e.ErrorText, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -520,10 +516,10 @@ Namespace DevExpress.XtraGrid.Views.Base
             End If
             SetFocusedHandle(h, False)
             RequestSync(True)
-            OnInitNewRow(h)
+            OnInitNewRow()
         End Sub
 
-        Friend Overridable Sub OnInitNewRow(rowHandle As Integer)
+        Friend Overridable Sub OnInitNewRow()
         End Sub
 
         Public Sub DeleteRow(rowHandle As Integer)
@@ -595,7 +591,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Try
                 If bs.Current Is item Then bs.EndEdit() Else item.EndEdit()
             Catch ex As Exception
-                RaiseInvalidRow(focusedHandle, ex)
+                RaiseInvalidRow(ex)
             End Try
         End Sub
 #End Region
@@ -825,7 +821,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Try
                 bs.EndEdit()
             Catch ex As Exception
-                RaiseInvalidRow(focusedHandle, ex)
+                RaiseInvalidRow(ex)
             End Try
         End Sub
 
@@ -873,11 +869,11 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Return
             End If
             e.Cancel = True
-            ShowInvalidValue(e.RowIndex, args.ErrorText, Nothing, value)
+            ShowInvalidValue(e.RowIndex, args.ErrorText, Nothing)
         End Sub
 
-        Private Sub ShowInvalidValue(rowIndex As Integer, errorText As String, ex As Exception, value As Object)
-            Dim args As New InvalidValueExceptionEventArgs(errorText, value)
+        Private Sub ShowInvalidValue(rowIndex As Integer, errorText As String, ex As Exception)
+            Dim args As New InvalidValueExceptionEventArgs(errorText)
             RaiseEvent InvalidValueException(Me, args)
             If args.ExceptionMode = ExceptionMode.DisplayError Then fGrid.Dgv.Rows(rowIndex).ErrorText = args.ErrorText
         End Sub
@@ -885,7 +881,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Friend Sub DgvDataError(e As DataGridViewDataErrorEventArgs)
             e.ThrowException = False
             e.Cancel = True
-            If e.RowIndex >= 0 Then ShowInvalidValue(e.RowIndex, If(e.Exception IsNot Nothing, e.Exception.Message, "Invalid value"), e.Exception, Nothing)
+            If e.RowIndex >= 0 Then ShowInvalidValue(e.RowIndex, If(e.Exception IsNot Nothing, e.Exception.Message, "Invalid value"), e.Exception)
         End Sub
 
         ''' <summary>Posts a cell the user edited; a handler that closes the editor meanwhile does not post it again.</summary>
@@ -906,7 +902,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Try
                     SetRowCellValue(h, col, dgv(e.ColumnIndex, e.RowIndex).Value)
                 Catch ex As Exception
-                    ShowInvalidValue(e.RowIndex, ex.Message, ex, dgv(e.ColumnIndex, e.RowIndex).Value)
+                    ShowInvalidValue(e.RowIndex, ex.Message, ex)
                     pendingRows = True
                 End Try
             Finally
@@ -1056,16 +1052,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
         Public ReadOnly Property RowHandle As Integer
         Public ReadOnly Property Info As IndicatorObjectInfoArgs
-        Public Property Handled As Boolean
     End Class
     Public Delegate Sub RowIndicatorCustomDrawEventHandler(sender As Object, e As RowIndicatorCustomDrawEventArgs)
 
     Public Class InitNewRowEventArgs
         Inherits EventArgs
-        Public Sub New(rowHandle As Integer)
-            Me.RowHandle = rowHandle
-        End Sub
-        Public ReadOnly Property RowHandle As Integer
     End Class
     Public Delegate Sub InitNewRowEventHandler(sender As Object, e As InitNewRowEventArgs)
 
@@ -1116,8 +1107,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Event InitNewRow As InitNewRowEventHandler
         Public Event PopupMenuShowing As PopupMenuShowingEventHandler
 
-        Friend Overrides Sub OnInitNewRow(rowHandle As Integer)
-            RaiseEvent InitNewRow(Me, New InitNewRowEventArgs(rowHandle))
+        Friend Overrides Sub OnInitNewRow()
+            RaiseEvent InitNewRow(Me, New InitNewRowEventArgs())
         End Sub
 
         Friend Overrides Function IndicatorText(rowHandle As Integer) As String
@@ -1128,7 +1119,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         ''' <summary>Raises PopupMenuShowing for a column header and shows the items as a ContextMenuStrip.</summary>
         Friend Overrides Sub ShowColumnMenu(col As GridColumn, location As Point)
-            Dim menu As New Menu.GridViewColumnMenu(Me, col)
+            Dim menu As New Menu.GridViewColumnMenu(col)
             RaiseEvent PopupMenuShowing(Me, New PopupMenuShowingEventArgs(GridMenuType.Column, menu))
             If menu.Items.Count = 0 Then Return
             Dim strip As New ContextMenuStrip()
@@ -1185,17 +1176,13 @@ Namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
 
     Public Class GridViewInfo
         Public Sub New(gridView As GridView)
-            View = gridView
         End Sub
-        Public ReadOnly Property View As GridView
     End Class
 End Namespace
 
 Namespace DevExpress.XtraGrid.Views.Grid.Handler
     Public Class GridHandler
         Public Sub New(gridView As GridView)
-            View = gridView
         End Sub
-        Public ReadOnly Property View As GridView
     End Class
 End Namespace
