@@ -121,11 +121,4 @@ Public Class Form2DetailTests
         dgv.EndEdit()
         Pump()
     End Sub
-
-    ''' <summary>Clicks the toolbar item that shows the caption as text (the caption item, not its glyph button).</summary>
-    Private Sub Click(f As Object, ribbon As String, caption As String)
-        Dim strip As ToolStrip = Part(f, ribbon).ToolStrip
-        strip.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = caption AndAlso TypeOf i.Tag Is DevExpress.XtraBars.BarStaticItem).PerformClick()
-        Pump()
-    End Sub
 End Class

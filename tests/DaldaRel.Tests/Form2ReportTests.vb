@@ -40,9 +40,7 @@ Public Class Form2ReportTests
         ThreeMasters()
         Sql("INSERT INTO dbo.con (ma, ten, gia) VALUES (@p0, @p1, @p2)", "A1", "con của A1", 2)
         Using f = OpenForm2()
-            Dim ribbon = f.Controls.OfType(Of RibbonControl)().First()
-            ribbon.ToolStrip.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "BÁO CÁO").PerformClick()
-            Pump()
+            Click(f, "RibbonControl", "BÁO CÁO")
             Dim link = Part(f, "PrintableComponentLink7")
             Using preview As Form = link.PreviewDialog
                 Assert.True(preview.Visible)

@@ -117,6 +117,15 @@ Public Module Ui
         Return Nothing
     End Function
 
+    ''' <summary>Clicks the item that shows the caption as text on a toolbar of the form (by its field
+    ''' name): the caption item, not its glyph button.</summary>
+    Public Sub Click(form As Object, ribbon As String, caption As String)
+        Dim strip As ToolStrip = Part(form, ribbon).ToolStrip
+        Dim shown = strip.Items.Cast(Of ToolStripItem)().Where(Function(i) i.Text = caption)
+        shown.OrderByDescending(Function(i) TypeOf i.Tag Is DevExpress.XtraBars.BarStaticItem).First().PerformClick()
+        Pump()
+    End Sub
+
     Public Sub Pump()
         For i = 1 To 20
             Application.DoEvents()
