@@ -19,7 +19,8 @@ namespace InventoryControl
 
         /// <summary>
         /// Start: "InventoryControl.exe login password". Logs in with the server and opens the
-        /// dashboard for the role it names; on refusal shows the server's message and ends.
+        /// dashboard for the role it names; on a tariff refusal shows TariffExpireNotificationWindow,
+        /// on another refusal the server's message, and ends.
         /// The auth result is {role: "admin"|"printer"|"seller", options, currency, shop: Shop}.
         /// </summary>
         protected override async void OnStartup(StartupEventArgs e)
@@ -33,6 +34,13 @@ namespace InventoryControl
                 var response = await Users.Auth();
                 if (!response.IsSuccess)
                 {
+                    if (response.IsTariffExpired)
+                    {
+                        // A tariff refusal shows the key's state; the program ends when that window closes.
+                        new TariffExpireNotificationWindow().ShowDialog();
+                        Shutdown();
+                        return;
+                    }
                     throw new Exception(response.ErrorString);
                 }
                 CurrentUser.Role = (string)response.Message["role"];

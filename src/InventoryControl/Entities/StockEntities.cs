@@ -14,6 +14,8 @@ namespace InventoryControl.Entities
         public string Model { get; set; }
         public string Color { get; set; }
         public string Size { get; set; }
+        /// <summary>The product's name as Product.ToFullName joins it.</summary>
+        public string FullName => new Product { Title = Title, Model = Model, Size = Size, Color = Color }.ToFullName();
         public int Count { get; set; }
         public decimal PriceWithDiscount { get; set; }
         public DateTime Date { get; set; }
@@ -43,6 +45,8 @@ namespace InventoryControl.Entities
         public string Model { get; set; }
         public string Color { get; set; }
         public string Size { get; set; }
+        /// <summary>The product's name as Product.ToFullName joins it.</summary>
+        public string FullName => new Product { Title = Title, Model = Model, Size = Size, Color = Color }.ToFullName();
         public int Count { get; set; }
         public decimal Price { get; set; }
         public DateTime Date { get; set; }
