@@ -48,12 +48,17 @@ Public Class Form2
         PrintableComponentLink7.ShowRibbonPreview(DevExpress.LookAndFeel.UserLookAndFeel.Default)
     End Sub
 
+    ' Mono remakes the detail lists only when the master row moves; .NET also when its ma changes, so new detail rows take the ma as typed.
+    Private Sub MaITextEdit_Validated(ByVal sender As Object, ByVal e As EventArgs) Handles MaITextEdit.Validated
+        ChaBindingSource.CurrencyManager.Refresh()
+    End Sub
+
 #End Region
 
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Con_copyTableAdapter.Fill(Me.ObtetraDataSet.con_copy)
         Me.ChaTableAdapter.Fill(Me.ObtetraDataSet.cha)
         Me.ConTableAdapter.Fill(Me.ObtetraDataSet.con)
-        Me.Con_copyTableAdapter.Fill(Me.ObtetraDataSet.con_copy)
         setHeaderFooter("", "")
     End Sub
 End Class

@@ -32,6 +32,10 @@ Public Class IClass
             Return False
         End If
         Try
+            ' The relations carry no constraint, so the detail rows are deleted here with their master.
+            For Each rel As DataRelation In dt.ChildRelations
+                Array.ForEach(CType(bd.Current, DataRowView).Row.GetChildRows(rel), Sub(child) child.Delete())
+            Next
             bd.RemoveCurrent()
             bd.EndEdit()
             am.UpdateAll(ds)

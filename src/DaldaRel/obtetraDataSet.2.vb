@@ -158,9 +158,9 @@ Partial Public Class obtetraDataSet
         MyBase.Tables.Add(Me.tablecon_copy)
         Me.tabledmkhachhang = New dmkhachhangDataTable()
         MyBase.Tables.Add(Me.tabledmkhachhang)
-        Me.relationFK_con_cha = New Global.System.Data.DataRelation("FK_con_cha", New Global.System.Data.DataColumn() {Me.tablecha.maColumn}, New Global.System.Data.DataColumn() {Me.tablecon.maColumn}, true)
+        Me.relationFK_con_cha = New Global.System.Data.DataRelation("FK_con_cha", New Global.System.Data.DataColumn() {Me.tablecha.maColumn}, New Global.System.Data.DataColumn() {Me.tablecon.maColumn}, false)
         Me.Relations.Add(Me.relationFK_con_cha)
-        Me.relationFK__con_copy__ma__2858E14B = New Global.System.Data.DataRelation("FK__con_copy__ma__2858E14B", New Global.System.Data.DataColumn() {Me.tablecha.maColumn}, New Global.System.Data.DataColumn() {Me.tablecon_copy.maColumn}, true)
+        Me.relationFK__con_copy__ma__2858E14B = New Global.System.Data.DataRelation("FK__con_copy__ma__2858E14B", New Global.System.Data.DataColumn() {Me.tablecha.maColumn}, New Global.System.Data.DataColumn() {Me.tablecon_copy.maColumn}, false)
         Me.Relations.Add(Me.relationFK__con_copy__ma__2858E14B)
     End Sub
     

@@ -46,6 +46,25 @@ Public Class Form2DetailTests
     End Sub
 
     <Fact>
+    Public Sub RowTypedIntoTheNewItemRowOfANewMasterTakesItsMa()
+        EmptyDatabase()
+        Using f = OpenForm2()
+            Click(f, "RibbonControl", "TẠO MỚI")
+            For Each field In {"MaITextEdit", "TenITextEdit"}
+                Part(f, field).Focus()
+                Part(f, field).EditValue = If(field = "MaITextEdit", "N1", "Phieu moi")
+            Next
+            Part(f, "TabbedControlGroupChiTiet").SelectedTabPageIndex = 0
+            TypeInCell(f, 1, 0, "gia", "12")
+            TypeInCell(f, 1, 0, "ten", "dong moi")
+            Assert.Equal("N1", Part(f, "IGridViewChiTiet01").GetRowCellValue(0, "ma"))
+            Answer("Yes")
+            Click(f, "RibbonControl", "LƯU")
+            Assert.Equal("N1", Sql("SELECT ma FROM dbo.con WHERE ten = @p0 AND gia = @p1", "dong moi", 12))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DeleteDetailRowAsksAndTheRowIsGoneAfterSave()
         OneMaster()
         Sql("INSERT INTO dbo.con (ma, ten) VALUES (@p0, @p1)", "A1", "c1")
@@ -112,9 +131,10 @@ Public Class Form2DetailTests
         End Using
     End Sub
 
-    ''' <summary>Types into a cell of a detail grid as a user does: selects the cell, edits it and commits it as Enter does.</summary>
+    ''' <summary>Types into a cell of a detail grid as a user does: focuses the grid, selects the cell, edits it and commits it as Enter does.</summary>
     Private Sub TypeInCell(f As Object, tab As Integer, row As Integer, field As String, text As String)
         Dim dgv = CType(Part(f, "IGridControlChiTiet0" & tab), Control).Controls.OfType(Of DataGridView)().First()
+        dgv.Focus()
         dgv.CurrentCell = dgv(dgv.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Tag.FieldName = field).Index, row)
         dgv.BeginEdit(True)
         dgv.EditingControl.Text = text
