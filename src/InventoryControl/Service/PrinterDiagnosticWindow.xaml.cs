@@ -259,10 +259,10 @@ namespace InventoryControl.Service
 
         private void SaveConfig()
         {
-            Config.Current.LabelLeftMargin = (int) this.labelLeftMarginTB.Value.Value;
-            Config.Current.LabelTopMargin = (int) this.labelTopMarginTB.Value.Value;
-            Config.Current.LabelRightMargin = (int) this.labelRightMarginTB.Value.Value;
-            Config.Current.LabelBottomMargin = (int) this.labelBottomMarginTB.Value.Value;
+            Config.Current.LabelLeftMargin = (int) this.labelLeftMarginTB.Value.GetValueOrDefault(Config.Current.LabelLeftMargin);
+            Config.Current.LabelTopMargin = (int) this.labelTopMarginTB.Value.GetValueOrDefault(Config.Current.LabelTopMargin);
+            Config.Current.LabelRightMargin = (int) this.labelRightMarginTB.Value.GetValueOrDefault(Config.Current.LabelRightMargin);
+            Config.Current.LabelBottomMargin = (int) this.labelBottomMarginTB.Value.GetValueOrDefault(Config.Current.LabelBottomMargin);
             Config.Current.Save();
         }
     }
