@@ -105,8 +105,10 @@ namespace InventoryControl.Tools.Admin
             // uninitialised, and the next Init call reloads instead of returning at once.
             isInitialized = false;
 
+            Cancel();
             cancellationTokenSource = new CancellationTokenSource();
             cancellationToken = cancellationTokenSource.Token;
+            CancellationToken token = cancellationToken;
 
             loadErrorPanel.Visibility = Visibility.Collapsed;
             waitPanel.Visibility = Visibility.Visible;
@@ -117,8 +119,8 @@ namespace InventoryControl.Tools.Admin
             DateTime dateFrom = DateTime.MinValue, dateTo = DateTime.MaxValue;
             if (allTimeCB.IsChecked == false)
             {
-                dateFrom = dateFromDTP.SelectedDate.Value;
-                dateTo = dateToDTP.SelectedDate.Value;
+                dateFrom = dateFromDTP.SelectedDate ?? DateTime.MinValue;
+                dateTo = dateToDTP.SelectedDate ?? DateTime.MaxValue;
                 // Remembered so that ResetDates, called on a shop change, restores this range
                 // instead of falling back to today.
                 customDateFrom = dateFrom;
@@ -147,15 +149,17 @@ namespace InventoryControl.Tools.Admin
 
                 try
                 {
-                    subReport = await Server.Report.GetReport(shop.ID, dateFrom, dateTo, CancellationToken.None);
+                    subReport = await Server.Report.GetReport(shop.ID, dateFrom, dateTo, token);
                 }
                 catch (Exception ex)
                 {
+                    if (token.IsCancellationRequested) return;
                     loadErrorTextLabel.Text = ex.Message;
                     waitPanel.Visibility = Visibility.Collapsed;
                     loadErrorPanel.Visibility = Visibility.Visible;
                     return;
                 }
+                if (token.IsCancellationRequested) return;
                 report.Inventarizations.AddRange(subReport.Inventarizations);
             }
 
@@ -168,15 +172,17 @@ namespace InventoryControl.Tools.Admin
 
                 try
                 {
-                    subProducts = await Products.GetProducts(shop.ID, CancellationToken.None);
+                    subProducts = await Products.GetProducts(shop.ID, token);
                 }
                 catch (Exception ex)
                 {
+                    if (token.IsCancellationRequested) return;
                     loadErrorTextLabel.Text = ex.Message;
                     waitPanel.Visibility = Visibility.Collapsed;
                     loadErrorPanel.Visibility = Visibility.Visible;
                     return;
                 }
+                if (token.IsCancellationRequested) return;
                 AllProducts.AddRange(subProducts);
             }
 
@@ -437,6 +443,11 @@ namespace InventoryControl.Tools.Admin
         private async void addEditButton_Click(object sender, RoutedEventArgs e)
         {
             string Note = commentTB.Text.Trim();
+            if (encashmentPriceNUD.Value == null)
+            {
+                MessageWindows.Stop("Укажите сумму инкассации!", "");
+                return;
+            }
             // The NumericUpDown holds a double, which is converted to decimal for storage.
             decimal Price = (decimal)encashmentPriceNUD.Value.Value;
 
@@ -551,8 +562,8 @@ namespace InventoryControl.Tools.Admin
                 return;
             }
 
-            DateTime dateFrom = dateFromDTP.SelectedDate.Value;
-            DateTime dateTo = dateToDTP.SelectedDate.Value;
+            DateTime dateFrom = dateFromDTP.SelectedDate ?? DateTime.MinValue;
+            DateTime dateTo = dateToDTP.SelectedDate ?? DateTime.MaxValue;
 
             System.Windows.Forms.SaveFileDialog dialog = new System.Windows.Forms.SaveFileDialog();
             dialog.Filter = "Excel|*.xlsx";
@@ -742,8 +753,8 @@ namespace InventoryControl.Tools.Admin
             }
             else
             {
-                DateTime dateFrom = dateFromDTP.SelectedDate.Value;
-                DateTime dateTo = dateToDTP.SelectedDate.Value;
+                DateTime dateFrom = dateFromDTP.SelectedDate ?? DateTime.MinValue;
+                DateTime dateTo = dateToDTP.SelectedDate ?? DateTime.MaxValue;
                 fileName += "от " + dateFrom.ToShortDateString() + " до " + dateTo.ToShortDateString();
             }
             if(SelectedShop != null)
