@@ -53,6 +53,7 @@ namespace InventoryControl.Tools.Admin
             // That token is not passed to the server call.
             cancellationTokenSource = new CancellationTokenSource();
             cancellationToken = cancellationTokenSource.Token;
+            CancellationTokenSource loadSource = cancellationTokenSource;
 
             loadErrorPanel.Visibility = Visibility.Collapsed;
             waitPanel.Visibility = Visibility.Visible;
@@ -64,8 +65,8 @@ namespace InventoryControl.Tools.Admin
             // after a shop change.
             if (allTimeCB.IsChecked == false)
             {
-                dateFrom = dateFromDTP.SelectedDate.Value;
-                dateTo = dateToDTP.SelectedDate.Value;
+                dateFrom = dateFromDTP.SelectedDate ?? DateTime.MinValue;
+                dateTo = dateToDTP.SelectedDate ?? DateTime.MaxValue;
                 customDateFrom = dateFrom;
                 customDateTo = dateTo;
             }
@@ -98,11 +99,16 @@ namespace InventoryControl.Tools.Admin
                 }
                 catch (Exception ex)
                 {
+                    if (loadSource != cancellationTokenSource)
+                        return;
                     loadErrorTextLabel.Text = ex.Message;
                     waitPanel.Visibility = Visibility.Collapsed;
                     loadErrorPanel.Visibility = Visibility.Visible;
                     return;
                 }
+
+                if (loadSource != cancellationTokenSource)
+                    return;
 
                 comings.AddRange(result);
 
@@ -326,8 +332,8 @@ namespace InventoryControl.Tools.Admin
 
         private async void exportExcelIcon_MouseLeftButtonDown(object sender, MouseButtonEventArgs e)
         {
-            DateTime from = dateFromDTP.SelectedDate.Value;
-            DateTime to = dateToDTP.SelectedDate.Value;
+            DateTime from = dateFromDTP.SelectedDate ?? DateTime.MinValue;
+            DateTime to = dateToDTP.SelectedDate ?? DateTime.MaxValue;
 
             var saveFileDialog = new System.Windows.Forms.SaveFileDialog
             {
@@ -365,8 +371,6 @@ namespace InventoryControl.Tools.Admin
                     excel.SetHeaderValue("Приходы " + (SelectedShop != null ? "магазина '" + SelectedShop.Name + "'" : "по всем магазинам"), -1, 16);
                     excel.NextRow();
                     excel.Merge("A2:" + colNumber + "2");
-                    // Both pickers are read even when "all time" is checked, so they must hold a
-                    // date or export throws before the dialog opens.
                     excel.SetHeaderValue((allTimeCB.IsChecked == true ? "За все время" : "От " + from.ToShortDateString() + " до " + to.ToShortDateString()) ?? "", -1, 16);
                     excel.NextRow();
                     // пустая линия
@@ -399,9 +403,7 @@ namespace InventoryControl.Tools.Admin
 
                     int totalCount = 0;
                     decimal totalPrice = 0;
-                    // These totals are computed but not exported. The footer copies the on-screen
-                    // counters instead, which show only the selected subset when a Shift selection
-                    // is active.
+                    // These totals are summed over every exported row and written in the footer.
                     await Task.Run(() =>
                     {
                         foreach (Coming item in Comings)
@@ -443,9 +445,9 @@ namespace InventoryControl.Tools.Admin
                     excel.NextRow();
 
                     excel.SetHeaderValue("Всего:");
-                    excel.SetValue(totalReturnsTB.Text);
+                    excel.SetValue(totalCount.ToString());
                     excel.SetHeaderValue("На сумму:");
-                    excel.SetValue(totalReturnsPriceTB.Text);
+                    excel.SetValue($"{Utils.ToPriceString(totalPrice)} {General.Currency}");
 
                     await excel.Save();
 
@@ -467,8 +469,8 @@ namespace InventoryControl.Tools.Admin
             }
             else
             {
-                DateTime from = dateFromDTP.SelectedDate.Value;
-                DateTime to = dateToDTP.SelectedDate.Value;
+                DateTime from = dateFromDTP.SelectedDate ?? DateTime.MinValue;
+                DateTime to = dateToDTP.SelectedDate ?? DateTime.MaxValue;
                 filename += "от " + from.ToShortDateString() + " до " + to.ToShortDateString();
             }
 
