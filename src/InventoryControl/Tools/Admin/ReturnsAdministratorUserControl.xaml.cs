@@ -99,8 +99,10 @@ namespace InventoryControl.Tools.Admin
             SelectedItems.Clear();
             BarcodeHandler.SetInputProductHandler(null);
             isInitialized = false;
+            Cancel();
             cancellationTokenSource = new CancellationTokenSource();
             cancellationToken = cancellationTokenSource.Token;
+            CancellationToken token = cancellationToken;
 
             loadErrorPanel.Visibility = Visibility.Collapsed;
             waitPanel.Visibility = System.Windows.Visibility.Visible;
@@ -110,10 +112,9 @@ namespace InventoryControl.Tools.Admin
             DateTime dateTo = DateTime.MaxValue;
             if (allTimeCB.IsChecked == false)
             {
-                // The casts assume both pickers have a value; an empty picker throws here, before
-                // the wait panel can be hidden.
-                dateFrom = (DateTime)dateFromDTP.SelectedDate;
-                dateTo = (DateTime)dateToDTP.SelectedDate;
+                // An empty picker leaves its end of the range open.
+                dateFrom = dateFromDTP.SelectedDate ?? DateTime.MinValue;
+                dateTo = dateToDTP.SelectedDate ?? DateTime.MaxValue;
                 // The dates are remembered so that ResetDates, which runs on every shop change,
                 // restores this period instead of today.
                 customDateFrom = dateFrom;
@@ -141,11 +142,20 @@ namespace InventoryControl.Tools.Admin
                 }
                 catch (Exception ex)
                 {
+                    if (token.IsCancellationRequested)
+                    {
+                        return;
+                    }
                     // One failing shop stops the whole load: nothing loaded so far is shown, and
                     // the error panel offers a retry that reloads all shops.
                     loadErrorTextLabel.Text = ex.Message;
                     waitPanel.Visibility = Visibility.Collapsed;
                     loadErrorPanel.Visibility = Visibility.Visible;
+                    return;
+                }
+
+                if (token.IsCancellationRequested)
+                {
                     return;
                 }
 
@@ -252,7 +262,8 @@ namespace InventoryControl.Tools.Admin
             try
             {
                 // Before the first Init the source is null; the empty catch swallows that, so
-                // Cancel can be called at any time. Init itself never checks the token.
+                // Cancel can be called at any time. Init stops after each server call once its
+                // token is cancelled.
                 cancellationTokenSource.Cancel();
             }
             catch
@@ -431,8 +442,8 @@ namespace InventoryControl.Tools.Admin
         /// </summary>
         private async void exportExcelIcon_MouseLeftButtonDown(object sender, MouseButtonEventArgs e)
         {
-            DateTime dateFrom = ((DateTime)dateFromDTP.SelectedDate).Date;
-            DateTime dateTo = ((DateTime)dateToDTP.SelectedDate).Date;
+            DateTime dateFrom = (dateFromDTP.SelectedDate ?? DateTime.MinValue).Date;
+            DateTime dateTo = (dateToDTP.SelectedDate ?? DateTime.MaxValue).Date;
 
             SaveFileDialog dialog = new SaveFileDialog()
             {
@@ -553,12 +564,11 @@ namespace InventoryControl.Tools.Admin
                     excel.NextRow();
 
                     excel.SetHeaderValue("Всего:", -1, 11);
-                    // The footer copies the totals from the screen, so when rows are selected it
-                    // shows the selection totals rather than totalCount and totalPrice from the
-                    // loop above.
-                    excel.SetValue(totalReturnsTB.Text, false);
+                    // The footer gives totalCount and totalPrice from the loop above, over every
+                    // exported row.
+                    excel.SetValue(totalCount.ToString(), false);
                     excel.SetHeaderValue("На сумму:", -1, 11);
-                    excel.SetValue(totalReturnsPriceTB.Text, false);
+                    excel.SetValue(totalPrice.ToPriceString() + " " + General.Currency, false);
 
                     await excel.Save();
                     MessageWindows.Information("Успешно!", "");
@@ -582,8 +592,8 @@ namespace InventoryControl.Tools.Admin
             }
             else
             {
-                DateTime dateFrom = ((DateTime)dateFromDTP.SelectedDate).Date;
-                DateTime dateTo = ((DateTime)dateToDTP.SelectedDate).Date;
+                DateTime dateFrom = (dateFromDTP.SelectedDate ?? DateTime.MinValue).Date;
+                DateTime dateTo = (dateToDTP.SelectedDate ?? DateTime.MaxValue).Date;
                 fileName += "от " + dateFrom.ToShortDateString() + " до " + dateTo.ToShortDateString();
             }
 
