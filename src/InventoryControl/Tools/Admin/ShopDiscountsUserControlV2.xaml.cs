@@ -169,6 +169,7 @@ namespace InventoryControl.Tools.Admin
                 waitPanel.Visibility = Visibility.Collapsed;
                 Shop.Discounts.Remove(discount);
                 UIItems.Remove(ui);
+                discountsPanel.Children.Remove(ui);
             }, delegate
             {
                 // These fields are read later by addButton_Click_1 when the caption is
@@ -208,6 +209,11 @@ namespace InventoryControl.Tools.Admin
                 return;
             }
 
+            if (!discountValueNUD.Value.HasValue)
+            {
+                MessageWindows.Stop("Введите значение скидки!", "");
+                return;
+            }
             decimal discountValue = (decimal)discountValueNUD.Value.Value;
             string richAdd = discountTypesCB.Text;
             var d = new Discount();
