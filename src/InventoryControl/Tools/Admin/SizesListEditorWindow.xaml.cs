@@ -27,6 +27,7 @@ namespace InventoryControl.Tools.Admin
         private Visual DeleteVisual;
         private Visual EditVisual;
         private Style IconGrayStyle;
+        private bool configLoaded;
 
         /// <summary>
         /// Replaces the shared ConfigOnline.Current with a fresh server copy, so a later save
@@ -41,6 +42,7 @@ namespace InventoryControl.Tools.Admin
             {
                 Service.ConfigOnline.Current = await Config.GetConfig();
                 sizesTB.Text = String.Join( Environment.NewLine, Service.ConfigOnline.Current.Sizes);
+                configLoaded = true;
             }
             catch ( Exception ex )
             {
@@ -165,6 +167,11 @@ namespace InventoryControl.Tools.Admin
 
         private async void saveButton_Click( object sender, RoutedEventArgs e )
         {
+            if ( !configLoaded )
+            {
+                MessageWindows.Stop( "Настройки не загружены!" );
+                return;
+            }
             // Splitting on '\n' and trimming each line also strips the '\r' of
             // Environment.NewLine. Blank lines are dropped and duplicates are kept. Example:
             // "S\r\n\r\n XL \r\n" gives ["S", "XL"]. An empty box gives an empty list.
