@@ -60,6 +60,8 @@ namespace InventoryControl.Tools.Admin
 
         private bool SelectedViaShiftOrCtrl = false;
 
+        private int loadVersion = 0;
+
         public TillAdministratorUserControl()
         {
             InitializeComponent();
@@ -99,8 +101,8 @@ namespace InventoryControl.Tools.Admin
             // remembered so that ResetDates restores it after a shop change.
             if (allTimeCB.IsChecked == false)
             {
-                dateFrom = dateFromDTP.SelectedDate.Value;
-                dateTo = dateToDTP.SelectedDate.Value;
+                dateFrom = dateFromDTP.SelectedDate ?? DateTime.MinValue;
+                dateTo = dateToDTP.SelectedDate ?? DateTime.MaxValue;
 
                 customDateFrom = dateFrom;
                 customDateTo = dateTo;
@@ -121,6 +123,7 @@ namespace InventoryControl.Tools.Admin
 
             // Totals are rebuilt from zero on each load by summing the per-shop results.
             tillTotalInfo = new TillTotalInfo();
+            int version = ++loadVersion;
 
             foreach (var shop in shops)
             {
@@ -135,12 +138,22 @@ namespace InventoryControl.Tools.Admin
                 }
                 catch (Exception ex)
                 {
+                    if (version != loadVersion)
+                    {
+                        return;
+                    }
+
                     // One failing shop aborts the whole load. Grids and totals keep their previous
                     // content, and isInitialized stays false until a retry succeeds.
                     loadErrorTextLabel.Text = ex.Message;
                     waitPanel.Visibility = Visibility.Collapsed;
                     loadErrorPanel.Visibility = Visibility.Visible;
 
+                    return;
+                }
+
+                if (version != loadVersion)
+                {
                     return;
                 }
 
@@ -540,8 +553,8 @@ namespace InventoryControl.Tools.Admin
                 sales = SelectedSales.OrderBy(s => s.Date).ToList();
             }
 
-            DateTime from = dateFromDTP.SelectedDate.Value;
-            DateTime to = dateToDTP.SelectedDate.Value;
+            DateTime from = dateFromDTP.SelectedDate ?? DateTime.MinValue;
+            DateTime to = dateToDTP.SelectedDate ?? DateTime.MaxValue;
 
             System.Windows.Forms.SaveFileDialog saveFileDialog = new System.Windows.Forms.SaveFileDialog() { Filter = "Excel|*.xlsx", FileName = GenerateExcelFileName() };
             if (saveFileDialog.ShowDialog() == System.Windows.Forms.DialogResult.OK)
@@ -750,8 +763,8 @@ namespace InventoryControl.Tools.Admin
             }
             else
             {
-                DateTime from = dateFromDTP.SelectedDate.Value;
-                DateTime to = dateToDTP.SelectedDate.Value;
+                DateTime from = dateFromDTP.SelectedDate ?? DateTime.MinValue;
+                DateTime to = dateToDTP.SelectedDate ?? DateTime.MaxValue;
 
                 fileName += "от " + from.ToShortDateString() + " до " + to.ToShortDateString();
             }
@@ -842,11 +855,16 @@ namespace InventoryControl.Tools.Admin
 
         private void salesDataGrid_SelectionChanged(object sender, SelectionChangedEventArgs e)
         {
-            // A plain click only clears the flag. SelectedSales is rebuilt only when Shift or Ctrl
-            // is held.
+            // A plain click clears the flag and any earlier Shift/Ctrl selection. SelectedSales is
+            // rebuilt only when Shift or Ctrl is held.
             if (!General.ShiftKeyPressed && !General.CtrlKeyPressed)
             {
                 SelectedViaShiftOrCtrl = false;
+                if (SelectedSales.Count > 0)
+                {
+                    SelectedSales.Clear();
+                    RecalculateCounters();
+                }
                 return;
             }
 
