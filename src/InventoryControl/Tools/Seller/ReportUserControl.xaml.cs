@@ -116,10 +116,10 @@ namespace InventoryControl.Tools.Seller
             if (
                 allTimeCB.IsChecked == false)
             {
-                // The casts throw if a picker has no selected date. ResetDates fills both pickers
-                // in the constructor, so this holds until a user clears one.
-                dateFrom = (DateTime)dateFromDTP.SelectedDate;
-                dateTo = (DateTime)dateToDTP.SelectedDate;
+                // A picker with no selected date leaves its bound open, as in all-time mode.
+                // ResetDates fills both pickers in the constructor.
+                dateFrom = dateFromDTP.SelectedDate ?? DateTime.MinValue;
+                dateTo = dateToDTP.SelectedDate ?? DateTime.MaxValue;
             }
 
             waitLabel.Text = "Загрузка данных";
@@ -429,7 +429,11 @@ namespace InventoryControl.Tools.Seller
         private async void addEditButton_Click(object sender, RoutedEventArgs e)
         {
             string note = commentTB.Text.Trim();
-            // Value is a nullable double. The cast throws if the box has been cleared to empty.
+            if (encashmentPriceNUD.Value == null)
+            {
+                MessageWindows.Stop("Укажите сумму инкассации!", "");
+                return;
+            }
             decimal price = (decimal)encashmentPriceNUD.Value;
 
             waitPanel.Visibility = Visibility.Visible;
