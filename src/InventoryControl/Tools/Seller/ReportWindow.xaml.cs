@@ -151,14 +151,14 @@ namespace InventoryControl.Tools.Seller
             loadErrorPanel.Visibility = Visibility.Hidden;
             waitPanel.Visibility = Visibility.Visible;
 
-            // With "all time" checked the range is MinValue to MaxValue; otherwise both pickers
-            // must hold a date, because .Value on an empty SelectedDate throws.
+            // With "all time" checked the range is MinValue to MaxValue; otherwise each picker
+            // that holds a date sets its end of the range, and an empty one leaves it open.
             var dateFrom = DateTime.MinValue;
             var dateTo = DateTime.MaxValue;
             if (allTimeCB.IsChecked == false)
             {
-                dateFrom = dateFromDTP.SelectedDate.Value;
-                dateTo = dateToDTP.SelectedDate.Value;
+                dateFrom = dateFromDTP.SelectedDate ?? dateFrom;
+                dateTo = dateToDTP.SelectedDate ?? dateTo;
             }
 
             Entities.Report report;
@@ -456,6 +456,11 @@ namespace InventoryControl.Tools.Seller
         private async void addEditButton_Click(object sender, RoutedEventArgs e)
         {
             string note = commentTB.Text.Trim();
+            if (encashmentPriceNUD.Value == null)
+            {
+                MessageWindows.Stop("Укажите сумму инкассации!", "");
+                return;
+            }
             decimal price = (decimal)encashmentPriceNUD.Value;
 
             waitPanel.Visibility = Visibility.Visible;
