@@ -112,12 +112,12 @@ namespace InventoryControl.Tools.Seller
             waitPanel.Visibility = Visibility.Visible;
             DateTime dateFrom = DateTime.MinValue;
             DateTime dateTo = DateTime.MaxValue;
-            // "All time" sends MinValue and MaxValue as the range; otherwise both pickers must
-            // hold a date, since .Value is read without a check.
+            // "All time" sends MinValue and MaxValue as the range; otherwise an empty picker
+            // leaves its end of the range open.
             if (allTimeCB.IsChecked == false)
             {
-                dateFrom = dateFromDTP.SelectedDate.Value;
-                dateTo = dateToDTP.SelectedDate.Value;
+                dateFrom = dateFromDTP.SelectedDate ?? DateTime.MinValue;
+                dateTo = dateToDTP.SelectedDate ?? DateTime.MaxValue;
 
             }
 
@@ -609,8 +609,8 @@ namespace InventoryControl.Tools.Seller
             }
             else
             {
-                var dateFrom = dateFromDTP.SelectedDate.Value;
-                var dateTo = dateToDTP.SelectedDate.Value;
+                var dateFrom = dateFromDTP.SelectedDate ?? DateTime.MinValue;
+                var dateTo = dateToDTP.SelectedDate ?? DateTime.MaxValue;
                 Name += "от " + dateFrom.ToShortDateString() + " до " + dateTo.ToShortDateString();
             }
             
@@ -632,9 +632,9 @@ namespace InventoryControl.Tools.Seller
                 sales = SelectedSales.OrderBy(s => s.Date).ToList();
             }
 
-            // Both pickers are read even for an all-time export, so they must hold dates.
-            var dateFrom = dateFromDTP.SelectedDate.Value;
-            var dateTo = dateToDTP.SelectedDate.Value;
+            // Both pickers are read even for an all-time export; an empty one leaves its end open.
+            var dateFrom = dateFromDTP.SelectedDate ?? DateTime.MinValue;
+            var dateTo = dateToDTP.SelectedDate ?? DateTime.MaxValue;
             System.Windows.Forms.SaveFileDialog saveFileDialog = new System.Windows.Forms.SaveFileDialog
             {
                 Filter = "Excel|*.xlsx",
