@@ -18,6 +18,8 @@ namespace InventoryControl.Tools.Admin
     {
         // null means every shop.
         Shop SelectedShop;
+        // Raised by each load; a load that finds it raised again was overtaken and shows nothing.
+        int loadVersion = 0;
 
         public DecomissionsAdministratorUserControl()
         {
@@ -49,6 +51,7 @@ namespace InventoryControl.Tools.Admin
         private async Task Init()
         {
             BarcodeHandler.SetInputProductHandler(null);
+            int version = ++loadVersion;
             loadErrorPanel.Visibility = Visibility.Collapsed;
             waitPanel.Visibility = Visibility.Visible;
 
@@ -56,8 +59,8 @@ namespace InventoryControl.Tools.Admin
             DateTime dateTo = DateTime.MaxValue;
             if (allTimeCB.IsChecked != true)
             {
-                dateFrom = dateFromDTP.SelectedDate.Value;
-                dateTo = dateToDTP.SelectedDate.Value;
+                dateFrom = dateFromDTP.SelectedDate ?? DateTime.MinValue;
+                dateTo = dateToDTP.SelectedDate ?? DateTime.MaxValue;
             }
 
             var shops = SelectedShop != null ? new List<Shop> { SelectedShop } : Dashboards.Admin.Shops;
@@ -71,12 +74,16 @@ namespace InventoryControl.Tools.Admin
                 }
                 catch (Exception ex)
                 {
+                    if (version != loadVersion)
+                        return;
                     loadErrorTextLabel.Text = ex.Message;
                     waitPanel.Visibility = Visibility.Collapsed;
                     loadErrorPanel.Visibility = Visibility.Visible;
                     return;
                 }
             }
+            if (version != loadVersion)
+                return;
 
             decomissionsDataGrid.ItemsSource = decommissions.OrderByDescending(d => d.Date).ToList();
             totalCountTB.Text = decommissions.Sum(d => d.Count).ToString();
