@@ -41,7 +41,7 @@ namespace InventoryControl.Tools.Admin
             try
             {
                 Service.ConfigOnline.Current = await Config.GetConfig();
-                sizesTB.Text = String.Join( Environment.NewLine, Service.ConfigOnline.Current.Colors);
+                colorsTB.Text = String.Join( Environment.NewLine, Service.ConfigOnline.Current.Colors);
                 configLoaded = true;
             }
             catch ( Exception ex )
@@ -175,7 +175,7 @@ namespace InventoryControl.Tools.Admin
             // Splitting on '\n' and trimming each line also strips the '\r' of
             // Environment.NewLine. Blank lines are dropped and duplicates are kept. Example:
             // "Red\r\n\r\n Blue \r\n" gives ["Red", "Blue"]. An empty box gives an empty list.
-            List<string> list = sizesTB.Text.Trim().Split( '\n' ).Select( s => s.Trim() ).Where( s => s != "" ).ToList();
+            List<string> list = colorsTB.Text.Trim().Split( '\n' ).Select( s => s.Trim() ).Where( s => s != "" ).ToList();
             // A copy taken before the replacement, so a failed save can restore the list the
             // server still holds.
             List<string> oldList = Service.ConfigOnline.Current.Colors.ToList();
