@@ -146,8 +146,8 @@ namespace InventoryControl.Tools.Admin
             // Column indexes follow the XAML order: Date, BarCode, Title, Color, Size, Model,
             // Count, Price. Index 3 is Color and 4 is Size, so reordering the XAML columns would
             // hide the wrong column here.
-            salesDataGrid.Columns[3].Visibility = Utils.ToVisibility(Comings.Any(item => !string.IsNullOrEmpty(item.Color)));
-            salesDataGrid.Columns[4].Visibility = Utils.ToVisibility(Comings.Any(item => !string.IsNullOrEmpty(item.Size)));
+            comingsDataGrid.Columns[3].Visibility = Utils.ToVisibility(Comings.Any(item => !string.IsNullOrEmpty(item.Color)));
+            comingsDataGrid.Columns[4].Visibility = Utils.ToVisibility(Comings.Any(item => !string.IsNullOrEmpty(item.Size)));
 
             RecalculateCounters(Comings.ToList());
             RefreshSalesGrid();
@@ -170,8 +170,8 @@ namespace InventoryControl.Tools.Admin
         {
             try
             {
-                salesDataGrid.ItemsSource = ProductsItemslist;
-                salesDataGrid.Items.Refresh();
+                comingsDataGrid.ItemsSource = ProductsItemslist;
+                comingsDataGrid.Items.Refresh();
             }
             catch (Exception)
             {
@@ -316,7 +316,7 @@ namespace InventoryControl.Tools.Admin
         private bool firstInititialized = false;
         private async void selectDateIcon_MouseLeftButtonDown(object sender, MouseButtonEventArgs e)
         {
-            salesDataGrid.Focus();
+            comingsDataGrid.Focus();
             await Init();
         }
 
@@ -491,8 +491,8 @@ namespace InventoryControl.Tools.Admin
         {
             try
             {
-                DataGridCellInfo cellInfo = salesDataGrid.CurrentCell;
-                Coming coming = salesDataGrid.CurrentCell.Item as Coming;
+                DataGridCellInfo cellInfo = comingsDataGrid.CurrentCell;
+                Coming coming = comingsDataGrid.CurrentCell.Item as Coming;
                 if (coming != null)
                 {
                     Clipboard.SetText(coming.BarCode);
@@ -506,24 +506,24 @@ namespace InventoryControl.Tools.Admin
         /// The subset totals are recalculated only when Shift is held. A plain click clears the
         /// subset through the preview handler below. Escape restores the totals for the whole list.
         /// </summary>
-        private void salesDataGrid_SelectionChanged(object sender, SelectionChangedEventArgs e)
+        private void comingsDataGrid_SelectionChanged(object sender, SelectionChangedEventArgs e)
         {
             if (!General.ShiftKeyPressed)
                 return;
 
             SelectedItems.Clear();
-            foreach (var item in salesDataGrid.SelectedItems)
+            foreach (var item in comingsDataGrid.SelectedItems)
             {
-                Coming sale = item as Coming;
+                Coming coming = item as Coming;
                 // The "as" cast can yield null for a non-Coming row, and RecalculateCounters would
                 // then throw on it.
-                SelectedItems.Add(sale);
+                SelectedItems.Add(coming);
             }
             RecalculateCounters(SelectedItems);
 
             Dashboards.Admin.DashboardWindow.SetOnEscapePressHandler(() =>
             {
-                this.salesDataGrid.UnselectAll();
+                this.comingsDataGrid.UnselectAll();
                 SelectedItems.Clear();
                 RecalculateCounters(Comings.ToList());
             });
@@ -542,11 +542,11 @@ namespace InventoryControl.Tools.Admin
                 totalPrice += item.Price * item.Count;
                 totalCount += item.Count;
             }
-            totalReturnsTB.Text = totalCount.ToString();
-            totalReturnsPriceTB.Text = $"{Utils.ToPriceString(totalPrice)} {General.Currency}";
+            totalComingsTB.Text = totalCount.ToString();
+            totalComingsPriceTB.Text = $"{Utils.ToPriceString(totalPrice)} {General.Currency}";
         }
 
-        private void salesDataGrid_PreviewMouseLeftButtonDown(object sender, MouseButtonEventArgs e)
+        private void comingsDataGrid_PreviewMouseLeftButtonDown(object sender, MouseButtonEventArgs e)
         {
             if (!General.ShiftKeyPressed)
             {
