@@ -135,10 +135,10 @@ namespace InventoryControl.Tools.Admin
             foreach (Shop shop in shops)
             {
                 waitLabel.Text = "Загрузка данных магазина '" + shop.Name + "'";
-                List<Return> salesRes = null;
+                List<Return> shopReturns = null;
                 try
                 {
-                    salesRes = await Server.Returns.GetReturns(shop.ID, dateFrom, dateTo);
+                    shopReturns = await Server.Returns.GetReturns(shop.ID, dateFrom, dateTo);
                 }
                 catch (Exception ex)
                 {
@@ -162,7 +162,7 @@ namespace InventoryControl.Tools.Admin
                 // Если клиент не выбран, записываем имена клиентов в возвраты
                 if (SelectedDiscount == null)
                 {
-                    foreach (Entities.Return item in salesRes)
+                    foreach (Entities.Return item in shopReturns)
                     {
                         // Names come from the discounts of the shop the return was loaded for. A
                         // return whose ClientID has no matching discount keeps its ClientName as
@@ -175,7 +175,7 @@ namespace InventoryControl.Tools.Admin
                     }
                 }
 
-                returns.AddRange(salesRes);
+                returns.AddRange(shopReturns);
             }
 
             // Если выбрали клиента с бонусной картой, мы скрываем столбец клиент, так как тут все одинаковые
@@ -183,11 +183,11 @@ namespace InventoryControl.Tools.Admin
             {
                 // The client column is found by position: it must stay the last column in the
                 // XAML, or another column gets hidden when a client is selected.
-                salesDataGrid.Columns[salesDataGrid.Columns.Count - 1].Visibility = Visibility.Collapsed;
+                returnsDataGrid.Columns[returnsDataGrid.Columns.Count - 1].Visibility = Visibility.Collapsed;
             }
             else
             {
-                salesDataGrid.Columns[salesDataGrid.Columns.Count - 1].Visibility = Visibility.Visible;
+                returnsDataGrid.Columns[returnsDataGrid.Columns.Count - 1].Visibility = Visibility.Visible;
             }
 
             // Делаем перерасчет кол-ва
@@ -207,8 +207,8 @@ namespace InventoryControl.Tools.Admin
             }
 
             // Показываем колонки цвет и размер если есть товары с таким свойством
-            salesDataGrid.Columns[3].Visibility = (Returns.Any(item => !string.IsNullOrEmpty(item.Color))).ToVisibility();
-            salesDataGrid.Columns[4].Visibility = (Returns.Any(item => !string.IsNullOrEmpty(item.Size))).ToVisibility();
+            returnsDataGrid.Columns[3].Visibility = (Returns.Any(item => !string.IsNullOrEmpty(item.Color))).ToVisibility();
+            returnsDataGrid.Columns[4].Visibility = (Returns.Any(item => !string.IsNullOrEmpty(item.Size))).ToVisibility();
 
             // Пересчитываем на экране
             RecalculateCounters(Returns.ToList());
@@ -246,8 +246,8 @@ namespace InventoryControl.Tools.Admin
             {
                 // Setting the source again and calling Refresh reapplies the filters; the filters
                 // shown accept every row.
-                salesDataGrid.ItemsSource = ProductsItemslist;
-                salesDataGrid.Items.Refresh();
+                returnsDataGrid.ItemsSource = ProductsItemslist;
+                returnsDataGrid.Items.Refresh();
             }
             catch (Exception)
             {
@@ -416,7 +416,7 @@ namespace InventoryControl.Tools.Admin
         /// </summary>
         private async void selectDateIcon_MouseLeftButtonDown(object sender, MouseButtonEventArgs e)
         {
-            salesDataGrid.Focus();
+            returnsDataGrid.Focus();
             await Init();
         }
 
@@ -635,10 +635,10 @@ namespace InventoryControl.Tools.Admin
         {
             try
             {
-                var celectedObject = salesDataGrid.CurrentCell;
+                var celectedObject = returnsDataGrid.CurrentCell;
                 // The barcode comes from the row of the current cell, which is not always the row
                 // that was right-clicked. Any error, such as a clipboard error, is ignored.
-                Return workingProduct = salesDataGrid.CurrentCell.Item as Return;
+                Return workingProduct = returnsDataGrid.CurrentCell.Item as Return;
                 if (workingProduct != null)
                 {
                     System.Windows.Clipboard.SetText(workingProduct.BarCode);
@@ -650,7 +650,7 @@ namespace InventoryControl.Tools.Admin
         /// <summary>
         /// Выделили возвраты
         /// </summary>
-        private void salesDataGrid_SelectionChanged(object sender, SelectionChangedEventArgs e)
+        private void returnsDataGrid_SelectionChanged(object sender, SelectionChangedEventArgs e)
         {
             // Totals switch to the selection only when Shift is held; otherwise the click handler
             // below has already reset them to all rows.
@@ -660,7 +660,7 @@ namespace InventoryControl.Tools.Admin
             }
 
             SelectedItems.Clear();
-            foreach (object item in salesDataGrid.SelectedItems)
+            foreach (object item in returnsDataGrid.SelectedItems)
             {
                 // A row that is not a Return is added as null, and RecalculateCounters would then
                 // throw on it.
@@ -674,7 +674,7 @@ namespace InventoryControl.Tools.Admin
             // Escape clears the selection and puts the totals back to all loaded returns.
             Dashboards.Admin.DashboardWindow.SetOnEscapePressHandler(delegate
             {
-                salesDataGrid.UnselectAll();
+                returnsDataGrid.UnselectAll();
                 SelectedItems.Clear();
                 // Пересчитываем цены и кол-во на экране
                 RecalculateCounters(Returns.ToList());
@@ -709,7 +709,7 @@ namespace InventoryControl.Tools.Admin
         /// <summary>
         /// Клик по продажам
         /// </summary>
-        private void salesDataGrid_PreviewMouseLeftButtonDown(object sender, MouseButtonEventArgs e)
+        private void returnsDataGrid_PreviewMouseLeftButtonDown(object sender, MouseButtonEventArgs e)
         {
             if (!General.ShiftKeyPressed)
             {
