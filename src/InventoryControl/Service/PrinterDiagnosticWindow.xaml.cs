@@ -29,10 +29,10 @@ namespace InventoryControl.Service
         public PrinterDiagnosticWindow(bool autoLogin = false)
         {
             this.InitializeComponent();
-            this.labelLeftMarginTB.Value = new double?((double) Config.Current.LabelLeftMargin);
-            this.labelRightMarginTB.Value = new double?((double) Config.Current.LabelRightMargin);
-            this.labelTopMarginTB.Value = new double?((double) Config.Current.LabelTopMargin);
-            this.labelBottomMarginTB.Value = new double?((double) Config.Current.LabelBottomMargin);
+            this.labelLeftMarginTB.Value = Config.Current.LabelLeftMargin;
+            this.labelRightMarginTB.Value = Config.Current.LabelRightMargin;
+            this.labelTopMarginTB.Value = Config.Current.LabelTopMargin;
+            this.labelBottomMarginTB.Value = Config.Current.LabelBottomMargin;
         }
 
         private async void authButton_Click(object sender, RoutedEventArgs e)

@@ -491,7 +491,6 @@ namespace InventoryControl.Tools.Admin
         {
             try
             {
-                DataGridCellInfo cellInfo = comingsDataGrid.CurrentCell;
                 Coming coming = comingsDataGrid.CurrentCell.Item as Coming;
                 if (coming != null)
                 {
