@@ -81,16 +81,16 @@ Partial Public Class IFormDoi
         ' focused group row's value. With no grouped column or an unset bd, the exception is shown
         ' in a message box and the position is left as it was.
         Try
-            Dim str As String = CType((CType(IGridViewDs02, ColumnView)).GroupedColumns.View.GroupedColumns(0).FieldName.ToString(), String)
-            bd.Position = bd.Find(str, IGridViewDs02.GetGroupRowValue((CType(IGridViewDs02, ColumnView)).FocusedRowHandle))
+            Dim str As String = IGridViewDs02.GroupedColumns.View.GroupedColumns(0).FieldName.ToString()
+            bd.Position = bd.Find(str, IGridViewDs02.GetGroupRowValue(IGridViewDs02.FocusedRowHandle))
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub IGridViewDs03_FocusedRowChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles IGridViewDs03.FocusedRowChanged
         Try
-            Dim str As String = CType(IGridViewDs03, ColumnView).GroupedColumns(0).ToString()
-            bd.Position = bd.Find(str, IGridViewDs03.GetGroupRowValue((CType(IGridViewDs03, ColumnView)).FocusedRowHandle))
+            Dim str As String = IGridViewDs03.GroupedColumns(0).ToString()
+            bd.Position = bd.Find(str, IGridViewDs03.GetGroupRowValue(IGridViewDs03.FocusedRowHandle))
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -98,32 +98,32 @@ Partial Public Class IFormDoi
 
     Private Sub IGridViewDs04_FocusedRowChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles IGridViewDs04.FocusedRowChanged
         Try
-            Dim str As String = CType(IGridViewDs04, ColumnView).GroupedColumns(0).ToString()
-            bd.Position = bd.Find(str, IGridViewDs04.GetGroupRowValue((CType(IGridViewDs04, ColumnView)).FocusedRowHandle))
+            Dim str As String = IGridViewDs04.GroupedColumns(0).ToString()
+            bd.Position = bd.Find(str, IGridViewDs04.GetGroupRowValue(IGridViewDs04.FocusedRowHandle))
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub IGridViewDs05_FocusedRowChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles IGridViewDs05.FocusedRowChanged
         Try
-            Dim str As String = CType(IGridViewDs05, ColumnView).GroupedColumns(0).ToString()
-            bd.Position = bd.Find(str, IGridViewDs05.GetGroupRowValue((CType(IGridViewDs05, ColumnView)).FocusedRowHandle))
+            Dim str As String = IGridViewDs05.GroupedColumns(0).ToString()
+            bd.Position = bd.Find(str, IGridViewDs05.GetGroupRowValue(IGridViewDs05.FocusedRowHandle))
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub IGridViewDs06_FocusedRowChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs)
         Try
-            Dim str As String = CType(IGridViewDs06, ColumnView).GroupedColumns(0).ToString()
-            bd.Position = bd.Find(str, IGridViewDs06.GetGroupRowValue((CType(IGridViewDs06, ColumnView)).FocusedRowHandle))
+            Dim str As String = IGridViewDs06.GroupedColumns(0).ToString()
+            bd.Position = bd.Find(str, IGridViewDs06.GetGroupRowValue(IGridViewDs06.FocusedRowHandle))
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub IGridViewDs07_FocusedRowChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs)
         Try
-            Dim str As String = CType(IGridViewDs07, ColumnView).GroupedColumns(0).ToString()
-            bd.Position = bd.Find(str, IGridViewDs07.GetGroupRowValue((CType(IGridViewDs07, ColumnView)).FocusedRowHandle))
+            Dim str As String = IGridViewDs07.GroupedColumns(0).ToString()
+            bd.Position = bd.Find(str, IGridViewDs07.GetGroupRowValue(IGridViewDs07.FocusedRowHandle))
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -134,7 +134,7 @@ Partial Public Class IFormDoi
     ''' </summary>
     Private Function checkContainsColumn(ByVal igridview As IGridView, ByVal lst As ArrayList) As Boolean
         For i = 0 To lst.Count - 1
-            If CType(igridview, DevExpress.XtraGrid.Views.Base.ColumnView).Columns.Contains(CType(igridview, DevExpress.XtraGrid.Views.Base.ColumnView).Columns(lst(i).ToString())) Then
+            If igridview.Columns.Contains(igridview.Columns(lst(i).ToString())) Then
 
             Else
                 XtraMessageBox.Show("Cột " & lst(i).ToString() & " của " & igridview.Name & " trong phương thức 'setColumnsChange... không tồn tại, bạn kiểm tra lại nhé !!! :-D ", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -213,11 +213,10 @@ Partial Public Class IFormDoi
         Me.state = state
     End Sub
     Private Sub BarButtonItemThoatPopUp1_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemThoatPopUp1.ItemClick
-        ' Assumes the container's owner is a PopupBaseEdit; the cast fails for any other owner.
-        CType(PopupContainerControl1.OwnerEdit, PopupBaseEdit).ClosePopup()
+        PopupContainerControl1.OwnerEdit.ClosePopup()
     End Sub
     Private Sub BarButtonItemThoatPopUp2_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemThoatPopUp2.ItemClick
-        CType(PopupContainerControl2.OwnerEdit, PopupBaseEdit).ClosePopup()
+        PopupContainerControl2.OwnerEdit.ClosePopup()
     End Sub
     Private Sub BarButtonItemFirstPopUp2_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarButtonItemFirstPopUp2.ItemClick
         ' Navigation does nothing until bdPopUp2 is assigned, and the same holds for bdPopUp1

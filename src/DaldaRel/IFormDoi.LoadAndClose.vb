@@ -197,7 +197,7 @@ Partial Public Class IFormDoi
 
 						' This cast needs every ISearchLookupEdit to also be a SearchLookUpEdit.
 						' Any other type throws InvalidCastException here.
-						view = CType(CType(ctr, SearchLookUpEdit).Properties, DevExpress.XtraEditors.Repository.RepositoryItemGridLookUpEditBase).View
+						view = CType(ctr, SearchLookUpEdit).Properties.View
 						' Handlers are added on every call, so calling this twice for the same
 						' control draws indicators twice. The view field ends up holding only the
 						' last view wired.
@@ -243,9 +243,9 @@ Partial Public Class IFormDoi
 	''' later keep their default condition.
 	''' </summary>
 	Private Sub setFilterConditionColumns(ByVal grid As GridView)
-		If CType(grid, GridView).Columns.Count > 0 Then
-			For i = 0 To CType(grid, GridView).Columns.Count - 1
-				CType(grid, GridView).Columns(i).OptionsFilter.AutoFilterCondition = AutoFilterCondition.Contains
+		If grid.Columns.Count > 0 Then
+			For i = 0 To grid.Columns.Count - 1
+				grid.Columns(i).OptionsFilter.AutoFilterCondition = AutoFilterCondition.Contains
 			Next
 		End If
 	End Sub

@@ -332,7 +332,7 @@ Partial Public Class IFormDoi
         setSubTruoc_Xoa()
         If setFuncTruoc_Xoa() Then
             ' The form returns to read-only and idle only when getDelete reports success.
-            If CBool(iclass.getDelete) Then
+            If iclass.getDelete Then
                 setReadonlyControl(True)
                 state = TrangThai.KhongLam
                 setSubSau_Xoa()
@@ -344,7 +344,7 @@ Partial Public Class IFormDoi
         setSubTruoc_LamTuoi()
         If setFuncTruoc_LamTuoi() Then
             ' As with delete, the state is reset only when getRefresh reports success.
-            If CBool(iclass.getRefresh) Then
+            If iclass.getRefresh Then
                 setReadonlyControl(True)
                 state = TrangThai.KhongLam
                 setSubSau_LamTuoi()
@@ -357,7 +357,7 @@ Partial Public Class IFormDoi
         ' Printing while editing forces a choice: save through the Luu button or cancel through
         ' the cancel button. PerformClick raises the same ItemClick handlers. Printing then goes
         ' ahead whatever the outcome, gated only by setFuncTruoc_In.
-        If Not CBool(getState() = TrangThai.KhongLam) Then
+        If Not getState() = TrangThai.KhongLam Then
             If (DevExpress.XtraEditors.XtraMessageBox.Show("Bạn có muốn 'Lưu' trước khi in không ?", "Thông báo", _
                                                                   MessageBoxButtons.YesNo, MessageBoxIcon.Information) = _
                         Windows.Forms.DialogResult.Yes) Then
@@ -431,7 +431,7 @@ Partial Public Class IFormDoi
                 End If
 
                 ' Read-only and idle are restored only when getUndo reports success.
-                If CBool(iclass.getUndo) Then
+                If iclass.getUndo Then
                     setReadonlyControl(True)
                     state = TrangThai.KhongLam
                     setSubSau_HuyThayDoi()

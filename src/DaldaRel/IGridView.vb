@@ -381,7 +381,7 @@ Public Class IGridView
                             e.ErrorText = " không được rỗng !"
                             e.Valid = False
                             Exit Sub
-                        ElseIf CType(e.Value.ToString(), String).Trim() = "" Then
+                        ElseIf e.Value.ToString().Trim() = "" Then
                             e.ErrorText = " không được rỗng !"
                             e.Valid = False
                             Exit Sub
@@ -405,7 +405,7 @@ Public Class IGridView
                             e.ErrorText = " không được rỗng !"
                             e.Valid = False
                             Exit Sub
-                        ElseIf CType(e.Value.ToString(), String).Trim() = "" Then
+                        ElseIf e.Value.ToString().Trim() = "" Then
                             e.ErrorText = " không được rỗng !"
                             e.Valid = False
                             Exit Sub
