@@ -84,7 +84,7 @@ Partial Public Class IFormDoi
         Try
             ' Or and And evaluate both sides, so state is read even when the key is neither Enter
             ' nor Tab.
-            If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) And state <> 0 Then
+            If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab) And state <> Constants.TrangThai.KhongLam Then
                 If (Me.TabbedControlGroupChiTiet.SelectedTabPageIndex = 0) AndAlso Me.TabbedControlGroupChiTiet.SelectedTabPageIndex <= SoTab - 1 Then
                     ' The grid posts its data before the editors and sources are committed. Focus
                     ' then returns to the first row after the commit.

@@ -171,7 +171,7 @@ Partial Public Class IFormDoi
 				' A False result here, or from setFuncTruoc_Thoat, leaves e.Cancel unset, so the
 				' close goes on without saving. Only a No answer at the prompt keeps the form
 				' open.
-				If getSave() And state <> 0 Then 'xoa thi ko can ghi lai du lieu
+				If getSave() And state <> Constants.TrangThai.KhongLam Then 'xoa thi ko can ghi lai du lieu
 					Me.Dispose()
 					Me.Close()
 				End If
