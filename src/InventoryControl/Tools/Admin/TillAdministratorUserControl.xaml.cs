@@ -60,8 +60,6 @@ namespace InventoryControl.Tools.Admin
 
         private bool SelectedViaShiftOrCtrl = false;
 
-        private int loadVersion = 0;
-
         public TillAdministratorUserControl()
         {
             InitializeComponent();
@@ -91,6 +89,7 @@ namespace InventoryControl.Tools.Admin
             isInitialized = false;
             cancellationTokenSource = new CancellationTokenSource();
             cancellationToken = cancellationTokenSource.Token;
+            CancellationTokenSource loadSource = cancellationTokenSource;
             loadErrorPanel.Visibility = Visibility.Collapsed;
             waitPanel.Visibility = Visibility.Visible;
 
@@ -123,7 +122,6 @@ namespace InventoryControl.Tools.Admin
 
             // Totals are rebuilt from zero on each load by summing the per-shop results.
             tillTotalInfo = new TillTotalInfo();
-            int version = ++loadVersion;
 
             foreach (var shop in shops)
             {
@@ -138,7 +136,7 @@ namespace InventoryControl.Tools.Admin
                 }
                 catch (Exception ex)
                 {
-                    if (version != loadVersion)
+                    if (loadSource != cancellationTokenSource)
                     {
                         return;
                     }
@@ -152,7 +150,7 @@ namespace InventoryControl.Tools.Admin
                     return;
                 }
 
-                if (version != loadVersion)
+                if (loadSource != cancellationTokenSource)
                 {
                     return;
                 }
