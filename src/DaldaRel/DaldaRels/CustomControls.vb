@@ -22,7 +22,7 @@ Public Class ITextEdit
 
     Protected Overrides Sub OnPaint(ByVal pe As System.Windows.Forms.PaintEventArgs)
         MyBase.OnPaint(pe)
-        ControlPaint.DrawBorder(pe.Graphics, pe.ClipRectangle, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Color.Black, 1, ButtonBorderStyle.Dotted)
+        ControlPaint.DrawBorder(pe.Graphics, Me.ClientRectangle, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Color.Black, 1, ButtonBorderStyle.Dotted)
     End Sub
 End Class
 
@@ -66,7 +66,7 @@ Public Class ISpinEdit
 
     Protected Overrides Sub OnPaint(ByVal pe As System.Windows.Forms.PaintEventArgs)
         MyBase.OnPaint(pe)
-        ControlPaint.DrawBorder(pe.Graphics, pe.ClipRectangle, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Color.Black, 1, ButtonBorderStyle.Dotted)
+        ControlPaint.DrawBorder(pe.Graphics, Me.ClientRectangle, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Color.Black, 1, ButtonBorderStyle.Dotted)
     End Sub
 End Class
 
@@ -74,7 +74,7 @@ Public Class IMeMoEdit
 
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
         MyBase.OnPaint(e)
-        ControlPaint.DrawBorder(e.Graphics, e.ClipRectangle, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Color.Black, 1, ButtonBorderStyle.Dotted)
+        ControlPaint.DrawBorder(e.Graphics, Me.ClientRectangle, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Color.Black, 1, ButtonBorderStyle.Dotted)
     End Sub
 
     Public Overrides ReadOnly Property EditorTypeName() As String
