@@ -27,7 +27,7 @@ Namespace DaldaRel.DaldaRels
             MyBase.OnPaint(pe)
             ' Only the bottom edge is drawn, as a one-pixel dotted black line. The other three
             ' edges have width zero, which gives the underline look.
-            ControlPaint.DrawBorder(pe.Graphics, pe.ClipRectangle, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, _
+            ControlPaint.DrawBorder(pe.Graphics, Me.ClientRectangle, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, _
                                                Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, _
                                                Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, _
                                                System.Drawing.Color.Black, 1, ButtonBorderStyle.Dotted)
