@@ -33,7 +33,7 @@ Namespace DaldaRel.DaldaRels
         Protected Overrides Sub OnPaint(ByVal pe As System.Windows.Forms.PaintEventArgs)
             MyBase.OnPaint(pe)
             ' Same dotted underline as the combo box: only the bottom edge is drawn.
-            System.Windows.Forms.ControlPaint.DrawBorder(pe.Graphics, pe.ClipRectangle, Me.Parent.BackColor, 0, System.Windows.Forms.ButtonBorderStyle.Solid, _
+            System.Windows.Forms.ControlPaint.DrawBorder(pe.Graphics, Me.ClientRectangle, Me.Parent.BackColor, 0, System.Windows.Forms.ButtonBorderStyle.Solid, _
                                    Me.Parent.BackColor, 0, System.Windows.Forms.ButtonBorderStyle.Solid, _
                                    Me.Parent.BackColor, 0, System.Windows.Forms.ButtonBorderStyle.Solid, _
                                    System.Drawing.Color.Black, 1, System.Windows.Forms.ButtonBorderStyle.Dotted)
@@ -47,6 +47,12 @@ Namespace DaldaRel.DaldaRels
         Protected Overrides Sub OnGotFocus(ByVal e As System.EventArgs)
             MyBase.OnGotFocus(e)
             ' Each visit to the field starts counting afresh.
+            i = 0
+        End Sub
+
+        Protected Overrides Sub OnMouseDown(ByVal e As System.Windows.Forms.MouseEventArgs)
+            MyBase.OnMouseDown(e)
+            ' A click may move to another part, so counting starts afresh.
             i = 0
         End Sub
 
@@ -75,6 +81,7 @@ Namespace DaldaRel.DaldaRels
                         Me.Select(6, 4)
                         Exit Sub
                     End If
+                    i = 0
                 End If
             End If
             MyBase.OnKeyUp(e)
