@@ -27,7 +27,7 @@ Partial Public Class ILookUpEdit
     ''' </summary>
     Protected Overrides Sub OnPaint(ByVal pe As PaintEventArgs)
         MyBase.OnPaint(pe)
-        ControlPaint.DrawBorder(pe.Graphics, pe.ClipRectangle, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, _
+        ControlPaint.DrawBorder(pe.Graphics, Me.ClientRectangle, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, _
          Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Color.Black, 1, ButtonBorderStyle.Dotted)
     End Sub
 
