@@ -358,6 +358,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return If(rowVisibleIndex >= 0 AndAlso rowVisibleIndex < rowsMap.Count, rowVisibleIndex, XGrid.InvalidRowHandle)
         End Function
 
+        ''' <summary>The handle of the row that shows the data source's row at listSourceIndex.</summary>
+        Public Function GetRowHandle(listSourceIndex As Integer) As Integer
+            Dim h = rowsMap.IndexOf(listSourceIndex)
+            Return If(h >= 0, h, XGrid.InvalidRowHandle)
+        End Function
+
         Public Function GetDataRow(rowHandle As Integer) As DataRow
             Dim item = ItemOf(rowHandle)
             If TypeOf item Is DataRowView Then Return DirectCast(item, DataRowView).Row

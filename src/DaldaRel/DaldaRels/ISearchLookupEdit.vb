@@ -45,7 +45,7 @@ Public Class ISearchLookupEdit
 
     Protected Overrides Sub OnPaint(ByVal pe As System.Windows.Forms.PaintEventArgs)
         MyBase.OnPaint(pe)
-        ControlPaint.DrawBorder(pe.Graphics, pe.ClipRectangle, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Color.Black, 1, ButtonBorderStyle.Dotted)
+        ControlPaint.DrawBorder(pe.Graphics, Me.ClientRectangle, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Me.Parent.BackColor, 0, ButtonBorderStyle.Solid, Color.Black, 1, ButtonBorderStyle.Dotted)
     End Sub
 
     Private Sub ISearchLookupEdit_EditValueChanging(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ChangingEventArgs)
@@ -116,7 +116,7 @@ Public Class ISearchLookupEdit
     Private Sub ISearchLookupEdit_EditValueChanging1(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ChangingEventArgs) Handles Me.EditValueChanging
         Dim edit As SearchLookUpEdit = CType(sender, SearchLookUpEdit)
         Dim indext2 As Integer = Me.Properties.GetIndexByKeyValue(e.NewValue)
-        rows = edit.Properties.View.GetDataRow(indext2)
+        rows = edit.Properties.View.GetDataRow(edit.Properties.View.GetRowHandle(indext2))
     End Sub
 
     Private Sub OnUpdateDisplayFilter(ByVal sender As Object, ByVal e As DisplayFilterEventArgs) Handles Me.UpdateDisplayFilter
@@ -146,7 +146,11 @@ Public Class ISearchLookupEdit
         End Sub
 
         Protected Overrides Sub UpdateDisplayFilter(ByVal displayFilter As String)
-            MyBase.UpdateDisplayFilter("""" & displayFilter & """")
+            If String.IsNullOrEmpty(displayFilter) OrElse displayFilter.StartsWith("""") Then
+                MyBase.UpdateDisplayFilter(displayFilter)
+            Else
+                MyBase.UpdateDisplayFilter("""" & displayFilter & """")
+            End If
         End Sub
     End Class
 End Class
