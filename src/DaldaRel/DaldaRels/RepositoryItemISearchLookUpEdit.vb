@@ -98,7 +98,7 @@ Namespace DaldaRel.DaldaRels
         Private Sub RepositoryItemISearchLookUpEdit_EditValueChanging(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ChangingEventArgs) Handles MyBase.EditValueChanging
             Dim edit As ISearchLookupEdit = CType(sender, ISearchLookupEdit)
             Dim index = edit.Properties.GetIndexByKeyValue(e.NewValue)
-            rows = edit.Properties.View.GetDataRow(index)
+            rows = edit.Properties.View.GetDataRow(edit.Properties.View.GetRowHandle(index))
         End Sub
 
     End Class
