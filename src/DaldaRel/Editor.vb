@@ -95,7 +95,7 @@ Module Editor
         End If
         If sle.EditValue = "All" Then
             tungay.EditValue = New Date(2012, 1, 1)
-            denngay.EditValue = New Date(2020, 1, 1)
+            denngay.EditValue = getNgayCuoiThang(Today)
         End If
     End Sub
     ''' <summary>
