@@ -168,7 +168,7 @@ Partial Public Class IFormDoi
             drv = bd.Current
             For Each var As DictionaryEntry In htEdit
                 If dt.Columns.Contains(var.Key.ToString) Then
-                    drv(var.Key.ToString) = var.Value
+                    If Not drv Is Nothing Then drv(var.Key.ToString) = var.Value
                 Else
                     XtraMessageBox.Show("Cột '" & var.Key.ToString & "' không tồn tại, bạn coi lại hàm 'setMacDinhCotAn' ?", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End If
