@@ -123,34 +123,41 @@ Partial Public Class IFormDoi
         End Try
     End Sub
     ''' <summary>
-    ''' The cancel prompt names only the open tab, but it reverts the whole DataSet.
+    ''' The cancel prompt names only the open tab, and it reverts only that tab's table.
     ''' </summary>
     Private Sub BarButtonItemHuyThayDoiChiTiet_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles BarStaticItemHuyThayDoiChiTiet.ItemClick, BarButtonGroupHuyThayDoiChiTiet.ItemClick
         ' title stays Nothing when the open tab is not below SoTab. Concatenation treats Nothing
         ' as empty, so the prompt then quotes nothing.
         Dim title As String = Nothing
+        Dim bangChon As DataTable = Nothing
         If (Me.TabbedControlGroupChiTiet.SelectedTabPageIndex = 0) AndAlso Me.TabbedControlGroupChiTiet.SelectedTabPageIndex <= SoTab - 1 Then
             title = Me.LayoutControlGroup01.Text
+            bangChon = Me.dt1
             Me.IGridViewChiTiet01.setUpdateData()
         End If
         If (Me.TabbedControlGroupChiTiet.SelectedTabPageIndex = 1) AndAlso Me.TabbedControlGroupChiTiet.SelectedTabPageIndex <= SoTab - 1 Then
             title = Me.LayoutControlGroup02.Text
+            bangChon = Me.dt2
             Me.IGridViewChiTiet02.setUpdateData()
         End If
         If (Me.TabbedControlGroupChiTiet.SelectedTabPageIndex = 2) AndAlso Me.TabbedControlGroupChiTiet.SelectedTabPageIndex <= SoTab - 1 Then
             title = Me.LayoutControlGroup03.Text
+            bangChon = Me.dt3
             Me.IGridViewChiTiet03.setUpdateData()
         End If
         If (Me.TabbedControlGroupChiTiet.SelectedTabPageIndex = 3) AndAlso Me.TabbedControlGroupChiTiet.SelectedTabPageIndex <= SoTab - 1 Then
             title = Me.LayoutControlGroup04.Text
+            bangChon = Me.dt4
             Me.IGridViewChiTiet04.setUpdateData()
         End If
         If (Me.TabbedControlGroupChiTiet.SelectedTabPageIndex = 4) AndAlso Me.TabbedControlGroupChiTiet.SelectedTabPageIndex <= SoTab - 1 Then
             title = Me.LayoutControlGroup05.Text
+            bangChon = Me.dt5
             Me.IGridViewChiTiet05.setUpdateData()
         End If
         If (Me.TabbedControlGroupChiTiet.SelectedTabPageIndex = 5) AndAlso Me.TabbedControlGroupChiTiet.SelectedTabPageIndex <= SoTab - 1 Then
             title = Me.LayoutControlGroup06.Text
+            bangChon = Me.dt6
             Me.IGridViewChiTiet06.setUpdateData()
         End If
         ' All six sources end their edits before HasChanges is read, so pending edits on any tab
@@ -199,15 +206,17 @@ Partial Public Class IFormDoi
                 MessageBox.Show(ex.Message)
             End Try
         End If
-        ' HasChanges and RejectChanges cover every table in ds, not just the open tab's table.
-        If Me.ds.HasChanges Then
+        ' The check and the revert cover only the open tab's table; with no such table they cover
+        ' every table in ds.
+        Dim coThayDoi As Boolean = If(IsNothing(bangChon), Me.ds.HasChanges, Not IsNothing(bangChon.GetChanges()))
+        If coThayDoi Then
             If XtraMessageBox.Show("Bạn có muốn hủy tất cả những thay đổi đang xảy ra ở '" + title + "'" & "  không ?", "Thông báo", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
                 ' Answering No leaves all changes in place.
-                Me.ds.RejectChanges()
+                If IsNothing(bangChon) Then Me.ds.RejectChanges() Else bangChon.RejectChanges()
             End If
         Else
-            ' This is shown only when no table in ds has changes, and only after the EndEdit calls
-            ' above.
+            ' This is shown only when the checked table or tables have no changes, and only after
+            ' the EndEdit calls above.
             XtraMessageBox.Show("Chưa có thay đổi dữ liệu xảy ra ở '" + title + "'" & " !!!", "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
     End Sub

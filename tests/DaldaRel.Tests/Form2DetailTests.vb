@@ -93,9 +93,12 @@ Public Class Form2DetailTests
     <Fact>
     Public Sub CancelDetailChangesAsksAndRejectsThem()
         OneMaster()
+        Sql("INSERT INTO dbo.con (ma, ten) VALUES (@p0, @p1)", "A1", "c1")
         Sql("INSERT INTO con_copy (ma, ten) VALUES (@p0, @p1)", "A1", "k1")
         Using f = OpenForm2()
             Click(f, "RibbonControl", "SỬA")
+            Part(f, "TabbedControlGroupChiTiet").SelectedTabPageIndex = 0
+            TypeInCell(f, 1, 0, "ten", "giữ")
             Part(f, "TabbedControlGroupChiTiet").SelectedTabPageIndex = 1
             Dim tab2 = Part(f, "IGridViewChiTiet02")
             TypeInCell(f, 2, 0, "ten", "đổi")
@@ -105,6 +108,7 @@ Public Class Form2DetailTests
             Assert.Equal("Bạn có muốn hủy tất cả những thay đổi đang xảy ra ở 'Tab2'  không ?", Prompts.Last())
             Assert.Equal(1, CInt(tab2.RowCount))
             Assert.Equal("k1", tab2.GetRowCellValue(0, "ten"))
+            Assert.Equal("giữ", Part(f, "IGridViewChiTiet01").GetRowCellValue(0, "ten"))
             Answer("OK")
             Click(f, "RibbonControl1", "HỦY THAY ĐỔI CHI TIẾT")
             Assert.Equal("Chưa có thay đổi dữ liệu xảy ra ở 'Tab2' !!!", Prompts.Last())
