@@ -55,7 +55,7 @@ Partial Public Class IFormDoi
             ' every data row's Mark is written again. On an empty grid the loop does not run.
             Case CollectionChangeAction.Refresh
                 For i As Integer = 0 To view.DataRowCount - 1
-                    view.SetRowCellValue(i, view.Columns("Mark"), view.IsRowSelected(view.GetVisibleRowHandle(i)))
+                    view.SetRowCellValue(i, view.Columns("Mark"), view.IsRowSelected(i))
                 Next
         End Select
     End Sub
