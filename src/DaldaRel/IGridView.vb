@@ -230,14 +230,15 @@ Public Class IGridView
             Me.OptionsLayout.StoreAllOptions = True
             Me.OptionsLayout.StoreAppearance = True
 
-            Dim saveDialog As New SaveFileDialog()
-            saveDialog.Filter = "xml files (*.xml)|*.xml"
-            saveDialog.FilterIndex = 1
-            saveDialog.RestoreDirectory = True
+            Using saveDialog As New SaveFileDialog()
+                saveDialog.Filter = "xml files (*.xml)|*.xml"
+                saveDialog.FilterIndex = 1
+                saveDialog.RestoreDirectory = True
 
-            If saveDialog.ShowDialog() = DialogResult.OK Then
-                Me.SaveLayoutToXml(saveDialog.FileName.ToString)
-            End If
+                If saveDialog.ShowDialog() = DialogResult.OK Then
+                    Me.SaveLayoutToXml(saveDialog.FileName.ToString)
+                End If
+            End Using
 
         End If
     End Sub
