@@ -44,13 +44,13 @@ Public Class MyVGridRegularState : Inherits RegularState
         If e.KeyCode = System.Windows.Forms.Keys.Tab OrElse e.KeyCode = System.Windows.Forms.Keys.Enter  Then
             If e.Shift Then
 
-                If (Me.Grid.FocusedRow.Equals(Me.Grid.GetFirstVisible())) Then
-                    CType(Me.Grid.Parent, ContainerControl).SelectNextControl(Me.Grid, False, True, True, True)
+                If (Me.Grid.FocusedRow IsNot Nothing AndAlso Me.Grid.FocusedRow.Equals(Me.Grid.GetFirstVisible())) Then
+                    Me.Grid.Parent.SelectNextControl(Me.Grid, False, True, True, True)
                     Return
                 End If
             Else
-                If (Me.Grid.FocusedRow.Equals(Me.Grid.GetLastVisible())) Then
-                    CType(Me.Grid.Parent, ContainerControl).SelectNextControl(Me.Grid, True, True, True, True)
+                If (Me.Grid.FocusedRow IsNot Nothing AndAlso Me.Grid.FocusedRow.Equals(Me.Grid.GetLastVisible())) Then
+                    Me.Grid.Parent.SelectNextControl(Me.Grid, True, True, True, True)
                     Return
                 End If
 
@@ -71,17 +71,17 @@ Public Class MyVGridEditingState : Inherits EditingState
 
             If e.Shift Then
 
-                If (Me.Grid.FocusedRow.Equals(Me.Grid.GetFirstVisible())) Then
+                If (Me.Grid.FocusedRow IsNot Nothing AndAlso Me.Grid.FocusedRow.Equals(Me.Grid.GetFirstVisible())) Then
 
                     Me.Grid.CloseEditor()
 
-                    CType(Me.Grid.Parent, ContainerControl).SelectNextControl(Me.Grid, False, True, True, True)
+                    Me.Grid.Parent.SelectNextControl(Me.Grid, False, True, True, True)
                     Return
                 End If
             Else
-                If (Me.Grid.FocusedRow.Equals(Me.Grid.GetLastVisible())) Then
+                If (Me.Grid.FocusedRow IsNot Nothing AndAlso Me.Grid.FocusedRow.Equals(Me.Grid.GetLastVisible())) Then
                     Me.Grid.CloseEditor()
-                    CType(Me.Grid.Parent, ContainerControl).SelectNextControl(Me.Grid, True, True, True, True)
+                    Me.Grid.Parent.SelectNextControl(Me.Grid, True, True, True, True)
                     Return
                 End If
 
