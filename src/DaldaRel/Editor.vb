@@ -12,18 +12,14 @@ Module Editor
     ''' are handled by DaysInMonth: any day in February 2024 gives 29 February 2024.
     ''' </summary>
     Public Function getNgayCuoiThang(ByVal ngay As DateTime) As DateTime
-        Dim ngaycuoi As DateTime
-        ngaycuoi = New Date(ngay.Year, ngay.Month, DateTime.DaysInMonth(ngay.Year, ngay.Month))
-        Return ngaycuoi
+        Return New Date(ngay.Year, ngay.Month, DateTime.DaysInMonth(ngay.Year, ngay.Month))
     End Function
     ''' <summary>
     ''' Returns the first day of ngay's month at midnight, so the range starts at 00:00 whatever
     ''' time ngay carried.
     ''' </summary>
     Public Function getNgayDauThang(ByVal ngay As DateTime) As DateTime
-        Dim ngaycuoi As DateTime
-        ngaycuoi = New Date(ngay.Year, ngay.Month, 1)
-        Return ngaycuoi
+        Return New Date(ngay.Year, ngay.Month, 1)
     End Function
     ''' <summary>
     ''' Fills tungay and denngay from the period code selected in sle. An empty selection, or a code
