@@ -115,8 +115,8 @@ Public Class ISearchLookupEdit
 
     Private Sub ISearchLookupEdit_EditValueChanging1(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ChangingEventArgs) Handles Me.EditValueChanging
         Dim edit As SearchLookUpEdit = CType(sender, SearchLookUpEdit)
-        Dim indext2 As Integer = Me.Properties.GetIndexByKeyValue(e.NewValue)
-        rows = edit.Properties.View.GetDataRow(edit.Properties.View.GetRowHandle(indext2))
+        Dim index As Integer = Me.Properties.GetIndexByKeyValue(e.NewValue)
+        rows = edit.Properties.View.GetDataRow(edit.Properties.View.GetRowHandle(index))
     End Sub
 
     Private Sub OnUpdateDisplayFilter(ByVal sender As Object, ByVal e As DisplayFilterEventArgs) Handles Me.UpdateDisplayFilter
