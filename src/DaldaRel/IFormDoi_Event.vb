@@ -88,7 +88,6 @@ Partial Public Class IFormDoi
     End Sub
 
     Private Sub view_CustomDrawRowIndicator(ByVal sender As Object, ByVal e As RowIndicatorCustomDrawEventArgs) Handles view.CustomDrawRowIndicator
-        Dim view As GridView = CType(sender, DevExpress.XtraGrid.Views.Grid.GridView)
         Dim temp As Boolean = False
         ' Group rows and the new-item row have negative handles, so they get no number.
         If e.RowHandle < 0 Then Return

@@ -181,7 +181,6 @@ Public Class IGridView
     ''' 55 leaves room for it.
     ''' </summary>
     Private Sub IGridView_CustomDrawRowIndicator(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowIndicatorCustomDrawEventArgs) Handles Me.CustomDrawRowIndicator
-        Dim view As GridView = CType(sender, GridView)
         Dim [sup] As Boolean = False
         If e.RowHandle >= 0 AndAlso e.Info.IsRowIndicator Then
             e.Info.DisplayText = (e.RowHandle + 1).ToString()

@@ -31,7 +31,6 @@ Public Class ISearchLookupEdit
     End Sub
 
     Private Sub view_CustomDrawRowIndicator(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowIndicatorCustomDrawEventArgs) Handles view.CustomDrawRowIndicator
-        Dim view1 As GridView = CType(sender, GridView)
         Dim bAdvanced As Boolean = False
         If e.RowHandle >= 0 Then
             If e.Info.IsRowIndicator Then
@@ -54,7 +53,6 @@ Public Class ISearchLookupEdit
 
     
     Private Sub fPropertiesView_CustomDrawRowIndicator(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowIndicatorCustomDrawEventArgs)
-        Dim view1 As GridView = CType(sender, GridView)
         Dim bAdvanced As Boolean = False
         If e.RowHandle >= 0 Then
             If e.Info.IsRowIndicator Then
@@ -67,7 +65,6 @@ Public Class ISearchLookupEdit
     End Sub
 
     Private Sub GridView5_CustomDrawRowIndicator(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowIndicatorCustomDrawEventArgs) Handles GridView5.CustomDrawRowIndicator
-        Dim view1 As GridView = CType(sender, GridView)
         Dim bAdvanced As Boolean = False
         If e.RowHandle >= 0 Then
             If e.Info.IsRowIndicator Then
