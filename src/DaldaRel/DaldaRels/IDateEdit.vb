@@ -70,18 +70,16 @@ Namespace DaldaRel.DaldaRels
                 ' Example: typing "1" then "5" at the day part selects the month (start 3, length
                 ' 2). Two digits there select the year (start 6, length 4).
                 If i = 2 Then
+                    i = 0
                     If Me.SelectionStart = 0 Then
-                        i = 0
                         Me.Select(3, 2)
                         ' Returning here skips MyBase.OnKeyUp for the key that caused the jump.
                         Exit Sub
                     End If
                     If Me.SelectionStart = 3 Then
-                        i = 0
                         Me.Select(6, 4)
                         Exit Sub
                     End If
-                    i = 0
                 End If
             End If
             MyBase.OnKeyUp(e)
