@@ -165,9 +165,10 @@ namespace InventoryControl.Tools.Seller
             waitLabel.Text = "Загрузка данных";
             try
             {
-                // A default token is passed, so Cancel() does not stop this request or the product
+                // A default token is passed, so Cancel() does not stop these requests or the product
                 // request below.
                 report = await Server.Report.GetReport(Dashboards.Seller.ShopID, dateFrom, dateTo, default(CancellationToken));
+                totalCash = (await Server.Sales.GetSalesTotalInfo(Dashboards.Seller.ShopID, dateFrom, dateTo, 0, default(CancellationToken))).TotalCash;
             }
             catch (Exception ex)
             {
@@ -427,8 +428,7 @@ namespace InventoryControl.Tools.Seller
 
         private void addEncashmentButton_Click(object sender, RoutedEventArgs e)
         {
-            // Nothing in this window ever assigns totalCash, so it stays 0 and this check returns
-            // every time before the panel opens.
+            // totalCash is the till's cash, read by Init.
             if (totalCash == 0)
             {
                 MessageWindows.Stop("На кассе нет средств!", "");
