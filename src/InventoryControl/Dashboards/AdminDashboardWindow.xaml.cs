@@ -208,9 +208,9 @@ namespace InventoryControl.Dashboards
 		}
 
 		/// <summary>
-		/// Every tab switch follows the same order: drop the Escape handler, replace the panel
-		/// content with a fresh control, record the tab, reset highlights, stop warehouse updates,
-		/// highlight the chosen button, then load shops and set the title.
+		/// Drops the Escape handler, stops the old warehouse control's updates, replaces the panel
+		/// content with a fresh control, records the tab, resets highlights, highlights the chosen
+		/// button, then loads shops and sets the title.
 		/// </summary>
 		private void ActivateSklad()
 		{
@@ -218,15 +218,13 @@ namespace InventoryControl.Dashboards
 			{
 				UnsetOnEscapePressHandler();
 
+				DisposeTabs();
 				dashboardPanel.Children.Clear();
 				skladAdministratorUserControl = new SkladAdministratorUserControl();
 				dashboardPanel.Children.Add(skladAdministratorUserControl);
 
 				CurrentTab = AdminDashboardTabs.Sklad;
 				ResetAllButtonsSelectEffects();
-				// Runs after a new warehouse control was assigned, so it stops updates on the new
-				// control rather than the one just removed.
-				DisposeTabs();
 				skladButtonBorder.BorderBrush = ButtonSelectColor;
 
 				skladAdministratorUserControl.RefreshShopsList();

@@ -202,14 +202,12 @@ namespace InventoryControl.Dashboards
         /// </summary>
         public async void ActivateSklad(string barcode = null)
         {
+            DisposeTabs();
             dashboardPanel.Children.Clear();
             skladSellerUserControl = new SkladSellerUserControl();
             dashboardPanel.Children.Add(skladSellerUserControl);
             CurrentTab = SellerDashboardTabs.Sklad;
             ResetAllButtonsSelectEffects();
-            // Runs after the new control replaced the old field, so StopRealTimeUpdating is called
-            // on the control just created, not on the one removed.
-            DisposeTabs();
             skladButtonBorder.BorderBrush = ButtonSelectColor;
             SetTitle("склад");
             await skladSellerUserControl.Init(false, barcode);
