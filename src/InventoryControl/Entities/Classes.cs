@@ -42,9 +42,9 @@ namespace InventoryControl.Entities
             return JToken.FromObject(this);
         }
 
-        public static Sale FromJson(JToken json)
+        public static Report FromJson(JToken json)
         {
-            return json.ToObject<Sale>();
+            return json.ToObject<Report>();
         }
 
         public List<Decommission> Decommissions { get; set; } = new List<Decommission>();
